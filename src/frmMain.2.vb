@@ -16,7 +16,7 @@ Partial Public Class frmMain
         lblPlayerVolDisplay.Text = intPlayerVolumeLevel.ToString
         txtPlaylistInterval.Text = GetSetting(Application.ProductName, "PlayerSettings", "IntervalTime", "20s")
 
-        AdjustVolume(intPlayerVolumeLevel)
+        AdjustVolume(0)
 
         ' A stored 0 turns the preview flag on; with no stored value the default of 1 leaves it
         ' off.
@@ -138,11 +138,11 @@ Partial Public Class frmMain
 #End Region
 
 #Region "Pre-Songboard Searching Buttons"
-    Private Sub btnSearchImport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSearchImport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearchImport.Click
         frmImport.ShowDialog()
 
     End Sub
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearchFiles.Click
         frmFileSelect.ShowDialog()
     End Sub
     Private Sub btnSearchYouTube_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -158,7 +158,7 @@ Partial Public Class frmMain
   
 #Region "Tool Bar Buttons"
 
-    Private Sub btnConfigure_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnConfigure_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnConfigure.Click
         'lets display the config dialog here
         If frmOptions.ShowDialog() <> Windows.Forms.DialogResult.Cancel Then
             LoadSoundBoard()
@@ -175,7 +175,7 @@ Partial Public Class frmMain
 
 #Region "Player Buttons"
 
-    Private Sub btnPlayerNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnPlayerNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPlayerNext.Click
         'REQUIREMENTS
         '#1: advance player to next song
         '#2: stop playing current song
@@ -212,7 +212,7 @@ Partial Public Class frmMain
 
         End If
     End Sub
-    Private Sub btnPlayerPrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnPlayerPrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPlayerPrevious.Click
         ' History works as a stack, so the newest entry, the last item, is the one brought back.
         If frmHistory.lvPlayListHistory.Items.Count <= 0 Then Exit Sub
         StopIntervalTimer()
@@ -278,7 +278,7 @@ Partial Public Class frmMain
         End If
 
     End Sub
-    Private Sub btnPlayerPause_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnPlayerPause_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPlayerPause.Click
         ' Pause only acts while playing and not already paused, so this button never resumes.
         If Not mStop And Not mPaused Then
             Pause()
@@ -292,7 +292,7 @@ Partial Public Class frmMain
 
         End If
     End Sub
-    Private Sub btnPlayerRestart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnPlayerRestart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPlayerRestart.Click
         StopIntervalTimer()
 
         If Not mStop Then

@@ -426,7 +426,7 @@ Partial Public Class frmMain
     End Sub
 
     'The timer that controls the interval play section
-    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles tmrPlayer.Tick
         ' For example, with a 250 ms timer and "30s" in the box, the song starts on the 120th
         ' tick, at 30000 ms.
         intTimerCount += tmrPlayer.Interval
@@ -622,7 +622,7 @@ Partial Public Class frmMain
         lvSearchDatabase.EndUpdate()
     End Sub
 
-    Private Sub btnSearchDatabase_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub btnSearchDatabase_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSearchDatabase.Click
         Me.UseWaitCursor = True
         SearchDatabaseForSong()
         Me.UseWaitCursor = False
@@ -644,7 +644,7 @@ Partial Public Class frmMain
         lblSearchResultsCount.Visible = True
     End Sub
 
-    Private Sub btnSearchDatabase_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub btnSearchDatabase_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtSearchDatabase.KeyPress
         ' Pressing Enter takes the same path as clicking Search.
         If e.KeyChar = ChrW(Keys.Enter) Then
             btnSearchDatabase.PerformClick()
@@ -655,12 +655,12 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub btnSearchClear_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub btnSearchClear_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSearchClear.Click
         lblSearchResultsCount.Visible = False
         lvSearchDatabase.Items.Clear()
     End Sub
 
-    Private Sub btnSearchRandom_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub btnSearchRandom_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSearchRandom.Click
         LoadRandomSong()
     End Sub
 
@@ -761,7 +761,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub pbPreview_Paint(ByVal sender As Object, ByVal e As PaintEventArgs)
+    Private Sub pbPreview_Paint(ByVal sender As Object, ByVal e As PaintEventArgs) Handles pbPreview.Paint
         With e.Graphics
             If mStop = False Then
                 .SmoothingMode = Drawing2D.SmoothingMode.HighSpeed
@@ -780,7 +780,7 @@ Partial Public Class frmMain
         End With
     End Sub
 
-    Private Sub Button6_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Button6_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnPlaylistClear.Click
         If lvPlayList.Items.Count > 0 Then
             If (MessageBox.Show("Are you sure you want to remove all songs from the playlist?", "Clear Playlist", MessageBoxButtons.OKCancel) = DialogResult.OK) Then
                 lvPlayList.Items.Clear()
@@ -789,7 +789,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub btnPlaylistRemoveItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub btnPlaylistRemoveItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnPlaylistRemoveItem.Click
         If lvPlayList.SelectedItems.Count > 0 Then
             lvPlayList.Items.Remove(lvPlayList.SelectedItems(0))
             UpdateNextSong()
@@ -800,7 +800,7 @@ Partial Public Class frmMain
         frmHistory.Show(Me)
     End Sub
 
-    Private Sub lvSearchDatabase_DoubleClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub lvSearchDatabase_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles lvSearchDatabase.DoubleClick
         If lvSearchDatabase.SelectedItems.Count > 0 Then
             AddSongToPlayList(lvSearchDatabase.SelectedItems(0))
         End If

@@ -8,7 +8,7 @@ Imports ICSharpCode.SharpZipLib.Zip
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-    Private Sub btnPlaylistMoveUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnPlaylistMoveUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPlaylistMoveUp.Click
         If lvPlayList.SelectedItems.Count > 0 Then
             Dim intPos As Integer = lvPlayList.SelectedItems(0).Index
             If intPos > 0 Then
@@ -33,7 +33,7 @@ Partial Public Class frmMain
     End Sub
 
 
-    Private Sub btnPlaylistMoveDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnPlaylistMoveDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPlaylistMoveDown.Click
         If lvPlayList.SelectedItems.Count > 0 Then
             Dim intPos As Integer = lvPlayList.SelectedItems(0).Index
             If intPos < (lvPlayList.Items.Count - 1) Then
@@ -52,7 +52,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub btnPlaylistMoveToTop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnPlaylistMoveToTop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPlaylistMoveToTop.Click
         If lvPlayList.SelectedItems.Count > 0 Then
             Dim intPos As Integer = lvPlayList.SelectedItems(0).Index
             If intPos > 0 Then
@@ -68,7 +68,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub btnPlaylistMoveToEnd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnPlaylistMoveToEnd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPlaylistMoveToEnd.Click
         If lvPlayList.SelectedItems.Count > 0 Then
             Dim intPos As Integer = lvPlayList.SelectedItems(0).Index
             If intPos < (lvPlayList.Items.Count - 1) Then
@@ -160,7 +160,7 @@ Partial Public Class frmMain
         ClearSongFromPlayer()
     End Sub
 
-    Private Sub lvPlayList_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
+    Private Sub lvPlayList_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lvPlayList.DragDrop
         If sender Is Nothing Then Exit Sub
         If TypeOf sender Is System.Windows.Forms.ListView Then
             Dim lv As System.Windows.Forms.ListView
@@ -176,7 +176,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub lvSearchDatabase_ItemDrag(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ItemDragEventArgs)
+    Private Sub lvSearchDatabase_ItemDrag(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ItemDragEventArgs) Handles lvSearchDatabase.ItemDrag
         If sender Is Nothing Then Exit Sub
         If TypeOf sender Is System.Windows.Forms.ListView Then
             Dim lv As System.Windows.Forms.ListView
@@ -188,7 +188,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub lvSearchDatabase_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
+    Private Sub lvSearchDatabase_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lvSearchDatabase.DragEnter
         If sender Is Nothing Then Exit Sub
         If TypeOf sender Is System.Windows.Forms.ListView Then
             ' The effect is set only for ListViewItem data. For anything else it stays None and
@@ -199,7 +199,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub lvPlayList_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
+    Private Sub lvPlayList_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lvPlayList.DragEnter
         If sender Is Nothing Then Exit Sub
         If TypeOf sender Is System.Windows.Forms.ListView Then
             If e.Data.GetDataPresent(GetType(ListViewItem)) Then
@@ -208,7 +208,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub lvPlayList_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lvPlayList_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvPlayList.DoubleClick
         'do we need to stop the playlist after current song?
         StopIntervalTimer()
         Dim bIsPlaying As Boolean = False
@@ -312,7 +312,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub btnSB1_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnSB1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSB1.Click, btnSB2.Click, btnSB3.Click, btnSB4.Click, btnSB5.Click, btnSB6.Click, btnSB7.Click, btnSB8.Click, btnSB9.Click, btnSB10.Click, btnSB11.Click, btnSB12.Click, btnSB13.Click, btnSB14.Click, btnSB15.Click, btnSB16.Click, btnSB17.Click, btnSB18.Click, btnSB19.Click, btnSB20.Click
         ' Any clip already playing is stopped first, so clips never overlap, even when the new
         ' file is missing.
         SBPlayer.controls.stop()
