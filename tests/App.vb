@@ -1,0 +1,201 @@
+Imports System.Collections.Generic
+Imports System.Reflection
+Imports System.Threading
+Imports Mono.Data.Sqlite
+
+''' <summary>
+''' Runs the program's main window once for the whole test run, on a thread of its own, as a user
+''' starts it: in a new working folder that holds a new song database, with a saved volume of 40.
+''' The tests work it through its own controls, on that thread.
+''' </summary>
+Public NotInheritable Class App
+    Implements IDisposable
+
+    ''' <summary>
+    ''' The name that the program's settings are saved under.
+    ''' </summary>
+    Public Const Product As String = "MP3GPlayer"
+    Public Shared Main As frmMain
+    Public Shared Folder As String
+    ''' <summary>
+    ''' The volume label as the window showed it when it had loaded.
+    ''' </summary>
+    Public Shared StartVolumeText As String
+    ''' <summary>
+    ''' The text of every dialog that an answer closed, in turn.
+    ''' </summary>
+    Public Shared ReadOnly Messages As New List(Of String)
+
+    Public Sub New()
+        Folder = Path.Combine(Path.GetTempPath(), "MP3GPlayer.Tests." & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(Folder)
+        Dim psiSqlite As New Diagnostics.ProcessStartInfo("sqlite3", """" & Path.Combine(Folder, "SongRepository.accdb") & """") With {
+            .UseShellExecute = False, .RedirectStandardInput = True}
+        Using prcSqlite As Diagnostics.Process = Diagnostics.Process.Start(psiSqlite)
+            prcSqlite.StandardInput.Write(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SongRepository.sql")))
+            prcSqlite.StandardInput.Close()
+            prcSqlite.WaitForExit()
+        End Using
+        Directory.SetCurrentDirectory(Folder)
+
+        Try
+            DeleteSetting(Product)
+        Catch
+        End Try
+        SaveSetting(Product, "PlayerSettings", "Volume", "40")
+
+        Dim evtStarted As New ManualResetEvent(False)
+        Dim thrUi As New Thread(Sub()
+                                    Try
+                                        Main = MP3GPlayer.My.MyProject.Forms.frmMain
+                                        Main.Show()
+                                        StartVolumeText = Main.lblPlayerVolDisplay.Text
+                                    Finally
+                                        evtStarted.Set()
+                                    End Try
+                                    Application.Run(Main)
+                                End Sub)
+        thrUi.SetApartmentState(ApartmentState.STA)
+        thrUi.IsBackground = True
+        thrUi.Start()
+        evtStarted.WaitOne()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Run(Sub() Main.Close())
+    End Sub
+
+    ''' <summary>
+    ''' Runs action on the window's thread and waits for it. Each modal dialog that it opens goes in
+    ''' turn to the next of answers; a dialog with no answer left, or an answer left over, fails.
+    ''' </summary>
+    Public Shared Sub Run(ByVal action As Action, ParamArray answers() As Action(Of Form))
+        Dim qAnswers As New Queue(Of Action(Of Form))(answers)
+        Dim exFailure As Exception = Nothing
+        Dim arRun As IAsyncResult = Main.BeginInvoke(
+            Sub()
+                ' The open dialogs in the order they showed; only the newest is answered, once
+                ' each time it comes to the top.
+                Dim lstOpen As New List(Of Form)
+                Dim frmAnswered As Form = Nothing
+                Dim ehHidden As EventHandler = Nothing
+                ehHidden = Sub(sender, e)
+                               If Not CType(sender, Form).Visible Then
+                                   RemoveHandler CType(sender, Form).VisibleChanged, ehHidden
+                                   lstOpen.Remove(CType(sender, Form))
+                                   frmAnswered = Nothing
+                               End If
+                           End Sub
+                Dim tmrAnswer As New Windows.Forms.Timer With {.Interval = 50}
+                AddHandler tmrAnswer.Tick,
+                    Sub()
+                        For Each frmOpen As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form))
+                            If frmOpen.Modal AndAlso frmOpen.Visible AndAlso Not lstOpen.Contains(frmOpen) Then
+                                lstOpen.Add(frmOpen)
+                                AddHandler frmOpen.VisibleChanged, ehHidden
+                            End If
+                        Next
+                        If lstOpen.Count > 0 AndAlso lstOpen.Last IsNot frmAnswered Then
+                            frmAnswered = lstOpen.Last
+                            If qAnswers.Count = 0 Then
+                                exFailure = New Exception("Unexpected dialog: " & DialogText(frmAnswered))
+                                frmAnswered.BeginInvoke(New Action(AddressOf frmAnswered.Close))
+                            Else
+                                qAnswers.Dequeue()(frmAnswered)
+                            End If
+                        End If
+                    End Sub
+                tmrAnswer.Start()
+                Try
+                    action()
+                Catch ex As Exception
+                    exFailure = ex
+                Finally
+                    tmrAnswer.Dispose()
+                    For Each frmOpen As Form In lstOpen
+                        RemoveHandler frmOpen.VisibleChanged, ehHidden
+                    Next
+                End Try
+            End Sub)
+        Assert.True(arRun.AsyncWaitHandle.WaitOne(TimeSpan.FromSeconds(60)), "The window's thread did not finish in time")
+        If exFailure IsNot Nothing Then Throw New Exception(exFailure.Message, exFailure)
+        Assert.True(qAnswers.Count = 0, qAnswers.Count & " expected dialog(s) did not open")
+    End Sub
+
+    ''' <summary>
+    ''' Runs SQL on the song database beside the program, for a test's own rows and checks.
+    ''' </summary>
+    Public Shared Function Sql(ByVal text As String, ParamArray values() As Object) As DataTable
+        Using connDb As New SqliteConnection("Data Source=" & Path.Combine(Folder, "SongRepository.accdb"))
+            connDb.Open()
+            Dim cmdSql As SqliteCommand = connDb.CreateCommand()
+            cmdSql.CommandText = text
+            For Each objValue As Object In values
+                cmdSql.Parameters.Add(New SqliteParameter With {.Value = objValue})
+            Next
+            Dim dtRows As New DataTable
+            dtRows.Load(cmdSql.ExecuteReader())
+            Return dtRows
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' Reads a value on the window's thread.
+    ''' </summary>
+    Public Shared Function [Get](Of T)(ByVal value As Func(Of T)) As T
+        Return CType(Main.Invoke(value), T)
+    End Function
+
+    ''' <summary>
+    ''' Starts action on the window's thread without waiting, for a handler that plays a song.
+    ''' </summary>
+    Public Shared Sub Post(ByVal action As Action)
+        Main.BeginInvoke(action)
+    End Sub
+
+    ''' <summary>
+    ''' Waits, up to seconds, until condition holds on the window's thread.
+    ''' </summary>
+    Public Shared Sub WaitFor(ByVal condition As Func(Of Boolean), ByVal what As String, Optional ByVal seconds As Integer = 10)
+        Dim dtEnd As Date = Now.AddSeconds(seconds)
+        Do Until [Get](condition)
+            Assert.True(Now < dtEnd, "Timed out waiting for " & what)
+            Thread.Sleep(50)
+        Loop
+    End Sub
+
+    ''' <summary>
+    ''' An answer: fill sets the dialog's fields, then the button with that caption is clicked.
+    ''' </summary>
+    Public Shared Function Click(ByVal caption As String, Optional ByVal fill As Action(Of Form) = Nothing) As Action(Of Form)
+        Return Sub(frmDialog)
+                   Messages.Add(DialogText(frmDialog))
+                   If fill IsNot Nothing Then fill(frmDialog)
+                   frmDialog.BeginInvoke(Sub() FindButton(frmDialog, caption).PerformClick())
+               End Sub
+    End Function
+
+    Private Shared Function FindButton(ByVal ctlParent As Control, ByVal caption As String) As Button
+        For Each ctlChild As Control In ctlParent.Controls
+            If TypeOf ctlChild Is Button AndAlso ctlChild.Text.Replace("&", "") = caption Then Return ctlChild
+            Dim btnFound As Button = FindButton(ctlChild, caption)
+            If btnFound IsNot Nothing Then Return btnFound
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' A message box's text, or another dialog's caption.
+    ''' </summary>
+    Private Shared Function DialogText(ByVal frmDialog As Form) As String
+        Dim fiText As FieldInfo = frmDialog.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+        If fiText Is Nothing Then Return frmDialog.Text
+        Return CStr(fiText.GetValue(frmDialog))
+    End Function
+
+End Class
+
+<CollectionDefinition("App")>
+Public Class AppCollection
+    Implements ICollectionFixture(Of App)
+End Class
