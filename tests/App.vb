@@ -25,6 +25,11 @@ Public NotInheritable Class App
     ''' The text of every dialog that an answer closed, in turn.
     ''' </summary>
     Public Shared ReadOnly Messages As New List(Of String)
+    ''' <summary>
+    ''' The dialogs that a Drive answer works until they close, and the first failure of a Run.
+    ''' </summary>
+    Private Shared ReadOnly Driven As New HashSet(Of Form)
+    Private Shared Failure As Exception
 
     Public Sub New()
         Folder = Path.Combine(Path.GetTempPath(), "MP3GPlayer.Tests." & Guid.NewGuid.ToString("N"))
@@ -71,11 +76,11 @@ Public NotInheritable Class App
     ''' </summary>
     Public Shared Sub Run(ByVal action As Action, ParamArray answers() As Action(Of Form))
         Dim qAnswers As New Queue(Of Action(Of Form))(answers)
-        Dim exFailure As Exception = Nothing
+        Failure = Nothing
         Dim arRun As IAsyncResult = Main.BeginInvoke(
             Sub()
                 ' The open dialogs in the order they showed; only the newest is answered, once
-                ' each time it comes to the top.
+                ' each time it comes to the top, unless an answer drives it.
                 Dim lstOpen As New List(Of Form)
                 Dim frmAnswered As Form = Nothing
                 Dim ehHidden As EventHandler = Nothing
@@ -83,6 +88,7 @@ Public NotInheritable Class App
                                If Not CType(sender, Form).Visible Then
                                    RemoveHandler CType(sender, Form).VisibleChanged, ehHidden
                                    lstOpen.Remove(CType(sender, Form))
+                                   Driven.Remove(CType(sender, Form))
                                    frmAnswered = Nothing
                                End If
                            End Sub
@@ -95,10 +101,10 @@ Public NotInheritable Class App
                                 AddHandler frmOpen.VisibleChanged, ehHidden
                             End If
                         Next
-                        If lstOpen.Count > 0 AndAlso lstOpen.Last IsNot frmAnswered Then
+                        If lstOpen.Count > 0 AndAlso lstOpen.Last IsNot frmAnswered AndAlso Not Driven.Contains(lstOpen.Last) Then
                             frmAnswered = lstOpen.Last
                             If qAnswers.Count = 0 Then
-                                exFailure = New Exception("Unexpected dialog: " & DialogText(frmAnswered))
+                                Failure = New Exception("Unexpected dialog: " & DialogText(frmAnswered))
                                 frmAnswered.BeginInvoke(New Action(AddressOf frmAnswered.Close))
                             Else
                                 qAnswers.Dequeue()(frmAnswered)
@@ -109,7 +115,7 @@ Public NotInheritable Class App
                 Try
                     action()
                 Catch ex As Exception
-                    exFailure = ex
+                    Failure = ex
                 Finally
                     tmrAnswer.Dispose()
                     For Each frmOpen As Form In lstOpen
@@ -118,7 +124,7 @@ Public NotInheritable Class App
                 End Try
             End Sub)
         Assert.True(arRun.AsyncWaitHandle.WaitOne(TimeSpan.FromSeconds(60)), "The window's thread did not finish in time")
-        If exFailure IsNot Nothing Then Throw New Exception(exFailure.Message, exFailure)
+        If Failure IsNot Nothing Then Throw New Exception(Failure.Message, Failure)
         Assert.True(qAnswers.Count = 0, qAnswers.Count & " expected dialog(s) did not open")
     End Sub
 
@@ -165,6 +171,13 @@ Public NotInheritable Class App
     End Sub
 
     ''' <summary>
+    ''' Raises a control's event the way Windows Forms does, through its protected On method.
+    ''' </summary>
+    Public Shared Sub Raise(ByVal ctlTarget As Control, ByVal onMethod As String, ByVal args As EventArgs)
+        GetType(Control).GetMethod(onMethod, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {args.GetType}, Nothing).Invoke(ctlTarget, {args})
+    End Sub
+
+    ''' <summary>
     ''' An answer: fill sets the dialog's fields, then the button with that caption is clicked.
     ''' </summary>
     Public Shared Function Click(ByVal caption As String, Optional ByVal fill As Action(Of Form) = Nothing) As Action(Of Form)
@@ -172,6 +185,25 @@ Public NotInheritable Class App
                    Messages.Add(DialogText(frmDialog))
                    If fill IsNot Nothing Then fill(frmDialog)
                    frmDialog.BeginInvoke(Sub() FindButton(frmDialog, caption).PerformClick())
+               End Sub
+    End Function
+
+    ''' <summary>
+    ''' An answer that works the dialog through steps, which end by closing it; the dialogs that
+    ''' the steps open go to the answers that follow.
+    ''' </summary>
+    Public Shared Function Drive(ByVal steps As Action(Of Form)) As Action(Of Form)
+        Return Sub(frmDialog)
+                   Messages.Add(DialogText(frmDialog))
+                   Driven.Add(frmDialog)
+                   frmDialog.BeginInvoke(Sub()
+                                             Try
+                                                 steps(frmDialog)
+                                             Catch ex As Exception
+                                                 If Failure Is Nothing Then Failure = ex
+                                                 frmDialog.Close()
+                                             End Try
+                                         End Sub)
                End Sub
     End Function
 
