@@ -228,7 +228,7 @@ Public Class frmImport
                     Else
                         mAlwaysAskAddWithoutMP3 = ALWAYS_ASK_ADD_WITOUT_MP3_YES
                     End If
-                Else
+                ElseIf IO.File.Exists(cFile.DirectoryName & "\" & IO.Path.GetFileNameWithoutExtension(cFile.FullName) & ".mp3") Then
                     pbProgress.Increment(1)
                     AddSongToImportList(cFile.FullName)
                 End If

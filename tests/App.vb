@@ -50,20 +50,24 @@ Public NotInheritable Class App
         SaveSetting(Product, "PlayerSettings", "Volume", "40")
 
         Dim evtStarted As New ManualResetEvent(False)
+        Dim exStart As Exception = Nothing
         Dim thrUi As New Thread(Sub()
                                     Try
                                         Main = MP3GPlayer.My.MyProject.Forms.frmMain
                                         Main.Show()
                                         StartVolumeText = Main.lblPlayerVolDisplay.Text
+                                    Catch ex As Exception
+                                        exStart = ex
                                     Finally
                                         evtStarted.Set()
                                     End Try
-                                    Application.Run(Main)
+                                    If exStart Is Nothing Then Application.Run(Main)
                                 End Sub)
         thrUi.SetApartmentState(ApartmentState.STA)
         thrUi.IsBackground = True
         thrUi.Start()
         evtStarted.WaitOne()
+        If exStart IsNot Nothing Then Throw New Exception("The main window did not start", exStart)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -207,13 +211,24 @@ Public NotInheritable Class App
                End Sub
     End Function
 
-    Private Shared Function FindButton(ByVal ctlParent As Control, ByVal caption As String) As Button
+    ''' <summary>
+    ''' An answer for a file dialog: types the file's full path and clicks Open or Save.
+    ''' </summary>
+    Public Shared Function ChooseFile(ByVal fileName As String, ByVal caption As String) As Action(Of Form)
+        Return Click(caption, Sub(f) FindControls(Of ComboBox)(f).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = fileName)
+    End Function
+
+    Public Shared Function FindControls(Of T As Control)(ByVal ctlParent As Control) As List(Of T)
+        Dim lstFound As New List(Of T)
         For Each ctlChild As Control In ctlParent.Controls
-            If TypeOf ctlChild Is Button AndAlso ctlChild.Text.Replace("&", "") = caption Then Return ctlChild
-            Dim btnFound As Button = FindButton(ctlChild, caption)
-            If btnFound IsNot Nothing Then Return btnFound
+            If TypeOf ctlChild Is T Then lstFound.Add(CType(ctlChild, T))
+            lstFound.AddRange(FindControls(Of T)(ctlChild))
         Next
-        Return Nothing
+        Return lstFound
+    End Function
+
+    Private Shared Function FindButton(ByVal ctlParent As Control, ByVal caption As String) As Button
+        Return FindControls(Of Button)(ctlParent).First(Function(b) b.Text.Replace("&", "") = caption)
     End Function
 
     ''' <summary>
