@@ -128,6 +128,7 @@ Partial Public Class frmMain
         bMainFormIsRunning = False
 
         StopPlayback()
+        CleanUp()
         ' The connection is closed before the CDG window is shut down.
         connSongDB.Close()
         CDGWindowShutdown()

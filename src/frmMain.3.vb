@@ -72,7 +72,6 @@ Partial Public Class frmMain
         StopPlaybackBass()
         pbPreview.Image = Nothing
         pbPreview.BackColor = Color.Black
-        CleanUp()
     End Sub
 
     Public Function LoadPreviousSong(ByVal itmSong As ListViewItem)
@@ -155,6 +154,9 @@ Partial Public Class frmMain
         If Not mCDGFile Is Nothing Then
             mCDGFile.Dispose()
         End If
+        ' The song's files extracted from a .zip are kept while it stays loaded, for Play after
+        ' Stop or Restart, and removed here when it leaves the player.
+        CleanUp()
 
         UpdateNextSong()
 
@@ -471,8 +473,12 @@ Partial Public Class frmMain
         Dim mp3FileName As String
         Dim tempSubDi As String
 
+        ' The names of the last song are cleared, so a song without a pair is never played as it.
+        mCDGFileName = ""
+        mMP3FileName = ""
+
         ' The extension tests are case-sensitive. ".ZIP" or ".CDG" falls through to Exit Sub and
-        ' leaves the stored file names unchanged.
+        ' leaves no file names to play.
         If Regex.IsMatch(strPlayerCurrentFile, "\.zip$") Then
             ' Each archive gets its own random subfolder, so extractions from different songs stay
             ' apart.
@@ -491,11 +497,10 @@ Partial Public Class frmMain
         ' same base name.
         mp3FileName = Regex.Replace(cdgFileName, "\.cdg$", ".mp3")
 
-        ' Without a matching MP3, both stored names keep their earlier values.
+        ' Without a matching MP3, both stored names stay empty.
         If File.Exists(mp3FileName) Then
             mMP3FileName = mp3FileName
             mCDGFileName = cdgFileName
-            mTempDir = ""
         End If
     End Sub
 
@@ -503,7 +508,7 @@ Partial Public Class frmMain
         If mTempDir <> "" Then
             Try
                 ' The delete is recursive. Any failure, such as a file still in use, is ignored so
-                ' the rest of the stop sequence carries on.
+                ' the rest of the clean-up carries on.
                 System.IO.Directory.Delete(mTempDir, True)
             Catch ex As Exception
                 'Just go on cleaning up the other things.

@@ -16,6 +16,14 @@ Public NotInheritable Class App
     ''' </summary>
     Public Const Product As String = "MP3GPlayer"
     Public Shared Main As frmMain
+    ''' <summary>
+    ''' The program's own history window, as frmMain reaches it (read it on the window's thread).
+    ''' </summary>
+    Public Shared ReadOnly Property History As frmHistory
+        Get
+            Return MP3GPlayer.My.MyProject.Forms.frmHistory
+        End Get
+    End Property
     Public Shared Folder As String
     ''' <summary>
     ''' The volume label as the window showed it when it had loaded.
@@ -175,10 +183,10 @@ Public NotInheritable Class App
     End Sub
 
     ''' <summary>
-    ''' Raises a control's event the way Windows Forms does, through its protected On method.
+    ''' Raises a control's or a timer's event the way Windows Forms does, through its protected On method.
     ''' </summary>
-    Public Shared Sub Raise(ByVal ctlTarget As Control, ByVal onMethod As String, ByVal args As EventArgs)
-        GetType(Control).GetMethod(onMethod, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {args.GetType}, Nothing).Invoke(ctlTarget, {args})
+    Public Shared Sub Raise(ByVal target As Object, ByVal onMethod As String, ByVal args As EventArgs)
+        target.GetType.GetMethod(onMethod, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {args.GetType}, Nothing).Invoke(target, {args})
     End Sub
 
     ''' <summary>
