@@ -220,6 +220,7 @@ Partial Class frmCDGWindow
         Me.pbIntermission.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
         Me.pbIntermission.TabIndex = 5
         Me.pbIntermission.TabStop = False
+        Me.pbIntermission.WaitOnLoad = True
         '
         'frmCDGWindow
         '

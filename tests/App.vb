@@ -183,10 +183,53 @@ Public NotInheritable Class App
     End Sub
 
     ''' <summary>
+    ''' Adds rows to the playlist as the singer dialog does, for Ann, with the file's name as the song.
+    ''' </summary>
+    Public Shared Sub Queue(ParamArray songs() As String)
+        Run(Sub()
+                For Each strSong As String In songs
+                    Main.lvPlayList.Items.Add(New ListViewItem({"Ann", Path.GetFileNameWithoutExtension(strSong), "Band", "0", strSong, "File"}))
+                Next
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Reads a value on the CDG window's own thread.
+    ''' </summary>
+    Public Shared Function Cdg(Of T)(ByVal value As Func(Of frmCDGWindow, T)) As T
+        Dim frmCdg As frmCDGWindow = Main.mCDGWindow
+        Dim arValue As IAsyncResult = frmCdg.BeginInvoke(Function() value(frmCdg))
+        Assert.True(arValue.AsyncWaitHandle.WaitOne(TimeSpan.FromSeconds(30)), "The CDG window's thread did not answer in time")
+        Return CType(frmCdg.EndInvoke(arValue), T)
+    End Function
+
+    ''' <summary>
+    ''' The colour that a control shows at the middle of its client area, as it paints itself.
+    ''' </summary>
+    Public Shared Function MiddleColour(ByVal ctlShown As Control) As Integer
+        Using bmpShown As New Bitmap(ctlShown.Width, ctlShown.Height)
+            ctlShown.DrawToBitmap(bmpShown, New Rectangle(Point.Empty, bmpShown.Size))
+            Return bmpShown.GetPixel(bmpShown.Width \ 2, bmpShown.Height \ 2).ToArgb
+        End Using
+    End Function
+
+    ''' <summary>
     ''' Raises a control's or a timer's event the way Windows Forms does, through its protected On method.
     ''' </summary>
     Public Shared Sub Raise(ByVal target As Object, ByVal onMethod As String, ByVal args As EventArgs)
         target.GetType.GetMethod(onMethod, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {args.GetType}, Nothing).Invoke(target, {args})
+    End Sub
+
+    ''' <summary>
+    ''' Waits, up to seconds, until condition holds on the CDG window's thread. (A wait on the main
+    ''' window's thread must not call the CDG window, which may need that thread meanwhile.)
+    ''' </summary>
+    Public Shared Sub WaitForCdg(ByVal condition As Func(Of frmCDGWindow, Boolean), ByVal what As String, Optional ByVal seconds As Integer = 10)
+        Dim dtEnd As Date = Now.AddSeconds(seconds)
+        Do Until Cdg(condition)
+            Assert.True(Now < dtEnd, "Timed out waiting for " & what)
+            Thread.Sleep(50)
+        Loop
     End Sub
 
     ''' <summary>

@@ -19,17 +19,18 @@ Public Class PlaybackTests
                 End Sub)
     End Sub
 
-    Private Sub Queue(ParamArray songs() As String)
-        App.Run(Sub()
-                    For Each strSong As String In songs
-                        App.Main.lvPlayList.Items.Add(New ListViewItem({"Ann", Path.GetFileNameWithoutExtension(strSong), "Band", "0", strSong, "File"}))
-                    Next
-                End Sub)
-    End Sub
-
     Private Shared Function Titles(ByVal lv As Func(Of ListView)) As String
         Return App.Get(Function() String.Join("|", lv().Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text)))
     End Function
+
+    ''' <summary>
+    ''' Waits until the player is empty after the last song, and then until the end's handling, which
+    ''' lets this wait in while it pumps messages, has finished.
+    ''' </summary>
+    Private Shared Sub WaitForTheEnd()
+        App.WaitFor(Function() mStop AndAlso App.Main.strPlayerCurrentSongName = "", "the song's end")
+        Threading.Thread.Sleep(300)
+    End Sub
 
     Private Shared Function Playing() As Boolean
         Return Not mStop AndAlso Bass.BASS_ChannelIsActive(mMP3Stream) = BASSActive.BASS_ACTIVE_PLAYING
@@ -37,7 +38,7 @@ Public Class PlaybackTests
 
     <Fact>
     Public Sub PlaysPausesResumesSeeksStopsAndRestarts()
-        Queue(WriteSong(strFolder, "One", 3))
+        App.Queue(WriteSong(strFolder, "One", 3))
         App.Post(Sub() App.Main.btnPlayerPlay.PerformClick())
         App.WaitFor(Function() Playing() AndAlso currentpos > 300 AndAlso App.Main.tbrPlayerSongPosition.Value > 0, "the position to move")
         Assert.Equal({"One", "00:03", ""}, App.Get(Function() {App.Main.lblPlayerSongName.Text, App.Main.lblPlayerSongLength.Text, Titles(Function() App.Main.lvPlayList)}))
@@ -65,13 +66,13 @@ Public Class PlaybackTests
         App.Post(Sub() App.Main.btnPlayerRestart.PerformClick())
         App.WaitFor(Function() Playing() AndAlso currentpos > 0, "the restart")
         Assert.InRange(currentpos, 0, 1500)
-        App.WaitFor(Function() mStop AndAlso App.Main.strPlayerCurrentSongName = "", "the song's end")
+        WaitForTheEnd()
         Assert.Equal("One", Titles(Function() App.History.lvPlayListHistory))
     End Sub
 
     <Fact>
     Public Sub AtTheEndTheNextRowIsLoadedAndAutoPlayStartsItAfterTheInterval()
-        Queue(WriteSong(strFolder, "One", 1), WriteSong(strFolder, "Two", 1))
+        App.Queue(WriteSong(strFolder, "One", 1), WriteSong(strFolder, "Two", 1))
         App.Run(Sub()
                     App.Main.cbPlaylistAuto.Checked = True
                     App.Main.txtPlaylistInterval.Text = "1s"
@@ -80,11 +81,11 @@ Public Class PlaybackTests
         App.WaitFor(Function() App.Main.tmrPlayer.Enabled, "the interval countdown")
         Assert.Equal({"One", "Two", "", "True"}, App.Get(Function() {Titles(Function() App.History.lvPlayListHistory), App.Main.strPlayerCurrentSongName, Titles(Function() App.Main.lvPlayList), mStop.ToString}))
         App.WaitFor(Function() Playing() AndAlso App.Main.strPlayerCurrentSongName = "Two", "the next song to start")
-        App.WaitFor(Function() mStop AndAlso App.Main.strPlayerCurrentSongName = "", "the last song's end")
+        WaitForTheEnd()
         Assert.Equal("One|Two", Titles(Function() App.History.lvPlayListHistory))
 
         App.Run(Sub() App.Main.cbPlaylistAuto.Checked = False)
-        Queue(WriteSong(strFolder, "Three", 1), WriteSong(strFolder, "Four", 1))
+        App.Queue(WriteSong(strFolder, "Three", 1), WriteSong(strFolder, "Four", 1))
         App.Post(Sub() App.Main.btnPlayerPlay.PerformClick())
         App.WaitFor(Function() Titles(Function() App.History.lvPlayListHistory) = "One|Two|Three", "the first song's end")
         Threading.Thread.Sleep(1500)
@@ -93,7 +94,7 @@ Public Class PlaybackTests
 
     <Fact>
     Public Sub NextPreviousAndClearMoveSongsBetweenThePlaylistThePlayerAndTheHistory()
-        Queue(WriteSong(strFolder, "One", 1), WriteSong(strFolder, "Two", 1), WriteSong(strFolder, "Three", 1))
+        App.Queue(WriteSong(strFolder, "One", 1), WriteSong(strFolder, "Two", 1), WriteSong(strFolder, "Three", 1))
         Dim player As Func(Of String) = Function() App.Main.strPlayerCurrentSongName & "/" & Titles(Function() App.Main.lvPlayList) & "/" & Titles(Function() App.History.lvPlayListHistory)
         Dim lstStates As New List(Of String)
         For Each btn As Func(Of Button) In {Function() App.Main.btnPlayerNext, Function() App.Main.btnPlayerNext, Function() App.Main.btnPlayerPrevious, Function() App.Main.btnPlayerClear}
@@ -108,7 +109,7 @@ Public Class PlaybackTests
         Dim strCdg As String = WriteSong(strFolder, "Zipped", 1)
         Dim strZip As String = Path.Combine(strFolder, "SC1-01 - Band - Zipped.zip")
         WriteZip(strZip, strCdg, Path.ChangeExtension(strCdg, ".mp3"))
-        Queue(strZip)
+        App.Queue(strZip)
         App.Post(Sub() App.Main.btnPlayerPlay.PerformClick())
         App.WaitFor(Function() Playing(), "the song to play")
         Dim strExtracted As String = Path.GetDirectoryName(mCDGFileName)
@@ -118,14 +119,14 @@ Public Class PlaybackTests
         App.Run(Sub() App.Main.btnPlayerStop.PerformClick())
         App.Post(Sub() App.Main.btnPlayerPlay.PerformClick())
         App.WaitFor(Function() Playing(), "the song to play again")
-        App.WaitFor(Function() mStop AndAlso App.Main.strPlayerCurrentSongName = "", "the song's end")
+        WaitForTheEnd()
         Assert.False(Directory.Exists(strExtracted))
     End Sub
 
     <Fact>
     Public Sub ARowWithoutACdgAndMp3PairGivesItsMessage()
         Dim strLonely As String = Path.Combine(strFolder, "Lonely.cdg")
-        Queue(WriteSong(strFolder, "Played", 1), strLonely)
+        App.Queue(WriteSong(strFolder, "Played", 1), strLonely)
         File.WriteAllBytes(strLonely, {})
         App.Run(Sub() App.Main.btnPlayerNext.PerformClick())
         App.Run(Sub() App.Main.btnPlayerNext.PerformClick(), App.Click("OK"))
@@ -135,7 +136,7 @@ Public Class PlaybackTests
 
     <Fact>
     Public Sub KeyAndVolumeStayInTheirRangesAndMuteToggles()
-        Queue(WriteSong(strFolder, "One", 1))
+        App.Queue(WriteSong(strFolder, "One", 1))
         App.Run(Sub() App.Main.btnPlayerNext.PerformClick())
         Dim press = Function(pb As Func(Of PictureBox), times As Integer)
                         App.Run(Sub()
@@ -162,7 +163,7 @@ Public Class PlaybackTests
 
     <Fact>
     Public Sub ThePlaylistMovesRemovesClearsAndADoubleClickedRowPlaysOn()
-        Queue("A.cdg", "B.cdg", "C.cdg", "D.cdg")
+        App.Queue("A.cdg", "B.cdg", "C.cdg", "D.cdg")
         Dim lstOrders As New List(Of String)
         For Each stp In {Tuple.Create(2, App.Main.btnPlaylistMoveUp), Tuple.Create(1, App.Main.btnPlaylistMoveToTop), Tuple.Create(1, App.Main.btnPlaylistMoveDown),
                          Tuple.Create(2, App.Main.btnPlaylistMoveToEnd), Tuple.Create(1, App.Main.btnPlaylistRemoveItem)}
@@ -177,7 +178,7 @@ Public Class PlaybackTests
         App.Run(Sub() App.Main.btnPlaylistClear.PerformClick(), App.Click("OK"))
         Assert.Equal("", Titles(Function() App.Main.lvPlayList))
 
-        Queue(WriteSong(strFolder, "One", 3), WriteSong(strFolder, "Two", 1))
+        App.Queue(WriteSong(strFolder, "One", 3), WriteSong(strFolder, "Two", 1))
         App.Post(Sub() App.Main.btnPlayerPlay.PerformClick())
         App.WaitFor(Function() Playing(), "the first song")
         App.Post(Sub()
@@ -190,7 +191,7 @@ Public Class PlaybackTests
 
     <Fact>
     Public Sub HistoryAddsTheSelectedSongToThePlaylistThroughTheSingerDialog()
-        Queue(WriteSong(strFolder, "One", 1))
+        App.Queue(WriteSong(strFolder, "One", 1))
         App.Run(Sub()
                     App.Main.btnPlayerNext.PerformClick()
                     App.Main.btnPlayerClear.PerformClick()
@@ -205,7 +206,7 @@ Public Class PlaybackTests
 
     <Fact>
     Public Sub TheDemoReminderPausesPlaybackAndShowsItsMessage()
-        Queue(WriteSong(strFolder, "One", 3))
+        App.Queue(WriteSong(strFolder, "One", 3))
         App.Post(Sub() App.Main.btnPlayerPlay.PerformClick())
         App.WaitFor(Function() Playing(), "the song to play")
         App.Run(Sub() App.Raise(App.Main.Timer1, "OnTick", EventArgs.Empty), App.Click("OK"))
