@@ -275,6 +275,7 @@ Partial Public Class frmMain
             pnlSoundboard.Enabled = False
             SBPlayer.controls.stop()
         Else
+            pnlSoundboard.Enabled = True
             ' Button N goes at index N - 1. Both arrays must already hold 20 slots.
             SoundBoardButtons(0) = btnSB1
             SoundBoardButtons(1) = btnSB2

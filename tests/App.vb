@@ -76,6 +76,8 @@ Public NotInheritable Class App
         thrUi.Start()
         evtStarted.WaitOne()
         If exStart IsNot Nothing Then Throw New Exception("The main window did not start", exStart)
+        ' The CDG window's loop starts a second after the window and loads the intermission fonts.
+        WaitFor(Function() NextSongFont IsNot Nothing, "the CDG window's loop")
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -119,7 +121,12 @@ Public NotInheritable Class App
                                 Failure = New Exception("Unexpected dialog: " & DialogText(frmAnswered))
                                 frmAnswered.BeginInvoke(New Action(AddressOf frmAnswered.Close))
                             Else
-                                qAnswers.Dequeue()(frmAnswered)
+                                Try
+                                    qAnswers.Dequeue()(frmAnswered)
+                                Catch ex As Exception
+                                    If Failure Is Nothing Then Failure = ex
+                                    frmAnswered.BeginInvoke(New Action(AddressOf frmAnswered.Close))
+                                End Try
                             End If
                         End If
                     End Sub
@@ -180,6 +187,18 @@ Public NotInheritable Class App
             Assert.True(Now < dtEnd, "Timed out waiting for " & what)
             Thread.Sleep(50)
         Loop
+    End Sub
+
+    ''' <summary>
+    ''' Opens Options from the Configure button, works it through steps and closes it with OK when
+    ''' okay, else with Cancel.
+    ''' </summary>
+    Public Shared Sub InOptions(ByVal steps As Action(Of frmOptions), ByVal okay As Boolean, ParamArray answers() As Action(Of Form))
+        Run(Sub() Main.btnConfigure.PerformClick(),
+            {Drive(Sub(f)
+                       steps(CType(f, frmOptions))
+                       If okay Then CType(f, frmOptions).btnOK.PerformClick() Else CType(f, frmOptions).btnCancel.PerformClick()
+                   End Sub)}.Concat(answers).ToArray)
     End Sub
 
     ''' <summary>

@@ -7,14 +7,7 @@ Public Class OptionsDatabaseTests
     Public Sub New()
         App.Sql("DELETE FROM SongList")
         App.Messages.Clear()
-    End Sub
-
-    Private Shared Sub InOptions(ByVal steps As Action(Of frmOptions), ParamArray answers() As Action(Of Form))
-        App.Run(Sub() App.Main.btnConfigure.PerformClick(),
-                {App.Drive(Sub(f)
-                               steps(CType(f, frmOptions))
-                               CType(f, frmOptions).btnCancel.PerformClick()
-                           End Sub)}.Concat(answers).ToArray)
+        App.Run(Sub() App.Main.btnPlayerStop.PerformClick())
     End Sub
 
     <Fact>
@@ -23,11 +16,12 @@ Public Class OptionsDatabaseTests
         Dim strBackup As String = Path.Combine(App.Folder, "backup-" & Guid.NewGuid.ToString("N") & ".accdb")
         Dim strCsv As String = Path.ChangeExtension(strBackup, ".csv")
 
-        InOptions(Sub(fo)
+        App.InOptions(Sub(fo)
+                      fo.tcTabs.SelectedTab = fo.tpDatabase
                       fo.btnDBBackup.PerformClick()
                       fo.btnDBExport.PerformClick()
                       fo.Button1.PerformClick()
-                  End Sub,
+                  End Sub, False,
                   App.ChooseFile(strBackup, "Save"), App.Click("OK"),
                   App.ChooseFile(strCsv, "Save"), App.Click("OK"),
                   App.Click("Yes"))
@@ -37,7 +31,10 @@ Public Class OptionsDatabaseTests
         Assert.Equal(0, App.Sql("SELECT * FROM SongList").Rows.Count)
 
         App.Messages.Clear()
-        InOptions(Sub(fo) fo.btnDBRestore.PerformClick(),
+        App.InOptions(Sub(fo)
+                          fo.tcTabs.SelectedTab = fo.tpDatabase
+                          fo.btnDBRestore.PerformClick()
+                      End Sub, False,
                   App.ChooseFile(strBackup, "Open"), App.Click("Yes"), App.Click("OK"))
         Assert.StartsWith("You are about to overwrite the live database in '" & DatabasePath & "' with a backup file in '" & strBackup & "'.", App.Messages(2))
         Assert.StartsWith("The Restore was successful.  A backup of the previous database was made to '" & Application.StartupPath & "\SongRepository_", App.Messages(3))
@@ -50,12 +47,16 @@ Public Class OptionsDatabaseTests
 
     <Fact>
     Public Sub BackupAndRestoreRefuseWhileThePlayerIsNotStopped()
-        App.Run(Sub() App.Main.StartIntervalTimer())
+        App.Run(Sub()
+                    App.Main.txtPlaylistInterval.Text = "60s"
+                    App.Main.StartIntervalTimer()
+                End Sub)
         Try
-            InOptions(Sub(fo)
+            App.InOptions(Sub(fo)
+                          fo.tcTabs.SelectedTab = fo.tpDatabase
                           fo.btnDBBackup.PerformClick()
                           fo.btnDBRestore.PerformClick()
-                      End Sub,
+                      End Sub, False,
                       App.Click("OK"), App.Click("OK"))
         Finally
             App.Run(Sub() App.Main.StopIntervalTimer())
