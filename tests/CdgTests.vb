@@ -138,14 +138,8 @@ Public Class CdgTests
 
     <Fact>
     Public Sub TheIntermissionShowsTheNextSongAndSingerTheMessageTheBackgroundsInTurnAndPlaysMusic()
-        Dim strBackgrounds() As String = {Path.Combine(strFolder, "bg1.png"), Path.Combine(strFolder, "bg2.png")}
-        For Each strBackground As String In strBackgrounds
-            Using bmpBackground As New Bitmap(8, 8)
-                bmpBackground.Save(strBackground, Imaging.ImageFormat.Png)
-            End Using
-        Next
+        Dim strBackgrounds() As String = WriteIntermissionFiles(strFolder)
         Dim strMusic As String = Path.Combine(strFolder, "Interlude.mp3")
-        WriteMp3(strMusic, 1)
         For Each strKey As String In {"ShowIntermission", "ShowNextSong", "ShowNextSinger", "ShowCustomMessage", "ShowBackgroundImages", "PlayMusic"}
             SaveSetting(App.Product, "IntermissionScreen", strKey, "1")
         Next

@@ -64,6 +64,21 @@ Public Module Media
     End Function
 
     ''' <summary>
+    ''' Two background images, bg1.png and bg2.png, and the music Interlude.mp3 in folder for the
+    ''' intermission screen. Returns the images' paths.
+    ''' </summary>
+    Public Function WriteIntermissionFiles(ByVal folder As String) As String()
+        Dim strImages() As String = {Path.Combine(folder, "bg1.png"), Path.Combine(folder, "bg2.png")}
+        For Each strImage As String In strImages
+            Using bmpImage As New Bitmap(8, 8)
+                bmpImage.Save(strImage, Imaging.ImageFormat.Png)
+            End Using
+        Next
+        WriteMp3(Path.Combine(folder, "Interlude.mp3"), 1)
+        Return strImages
+    End Function
+
+    ''' <summary>
     ''' The files put in a .zip archive under their own names.
     ''' </summary>
     Public Sub WriteZip(ByVal zipName As String, ParamArray files() As String)

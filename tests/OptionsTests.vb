@@ -32,14 +32,8 @@ Public Class OptionsTests
 
     <Fact>
     Public Sub IntermissionOptionsAreSavedAndTheIntermissionScreenReloadsThem()
-        Dim strImages() As String = {Path.Combine(strFolder, "bg1.png"), Path.Combine(strFolder, "bg2.png")}
-        For Each strImage As String In strImages
-            Using bmpImage As New Bitmap(8, 8)
-                bmpImage.Save(strImage, Imaging.ImageFormat.Png)
-            End Using
-        Next
+        Dim strImages() As String = WriteIntermissionFiles(strFolder)
         Dim strMusic As String = Path.Combine(strFolder, "Interlude.mp3")
-        WriteMp3(strMusic, 1)
         Dim strNumbers As String = ""
         Dim intColour As Integer
 
