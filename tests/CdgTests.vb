@@ -92,21 +92,17 @@ Public Class CdgTests
                                                                               Return True
                                                                           End Function)
         Try
-            ' The window's place and size are saved, and the next start reads them back.
-            run(Sub(w) w.Bounds = New Rectangle(110, 90, 420, 330))
-            Threading.Thread.Sleep(300)
-            run(Sub(w)
-                    w.SaveCDGSettings()
-                    w.Bounds = New Rectangle(10, 10, 200, 200)
-                End Sub)
-            Threading.Thread.Sleep(300)
-            run(Sub(w) w.LoadCDGWindowSettings())
-            ' X11 applies a new place and size a little later.
-            Dim dtEnd As Date = Now.AddSeconds(5)
-            Do Until App.Cdg(Function(w) w.Bounds = New Rectangle(110, 90, 420, 330)) OrElse Now > dtEnd
-                Threading.Thread.Sleep(100)
-            Loop
-            Assert.Equal(New Rectangle(110, 90, 420, 330), App.Cdg(Function(w) w.Bounds))
+            ' The window's place and size are saved, and the next start reads them back. Mono's X11
+            ' driver later replays the sizes in between from whichever thread pumps events, so the
+            ' main window's thread waits, and the place is read as the load leaves it.
+            Dim rectLoaded As Rectangle = App.Get(Function() App.Cdg(Function(w)
+                                                                         w.Bounds = New Rectangle(110, 90, 420, 330)
+                                                                         w.SaveCDGSettings()
+                                                                         w.Bounds = New Rectangle(10, 10, 200, 200)
+                                                                         w.LoadCDGWindowSettings()
+                                                                         Return w.Bounds
+                                                                     End Function))
+            Assert.Equal(New Rectangle(110, 90, 420, 330), rectLoaded)
 
             run(Sub(w)
                     w.Location = New Point(40, 30)

@@ -151,6 +151,39 @@ Public Class OptionsTests
     End Sub
 
     <Fact>
+    Public Sub CdgWindowOptionsAreSavedAndTheCdgWindowPicksThemUp()
+        Dim bOnTop As Boolean = Setting("CDGWindow", "AlwaysOnTop") <> "0"
+        ' The CDG window's loop saves its own state too, so it waits between two passes while OK
+        ' saves, and then reads the new settings first, as it does when OK comes between passes.
+        Dim evtWaiting As New Threading.ManualResetEvent(False), evtGo As New Threading.ManualResetEvent(False)
+        App.Main.mCDGWindow.BeginInvoke(Sub()
+                                            evtWaiting.Set()
+                                            evtGo.WaitOne()
+                                        End Sub)
+        evtWaiting.WaitOne()
+        Try
+            App.InOptions(Sub(fo)
+                              fo.tcTabs.SelectedTab = fo.tpPlayer
+                              fo.cbCDGOnTop.Checked = Not bOnTop
+                              fo.cbCDGFullScreen.Checked = False
+                              fo.cmbCDGDefaultScreen.SelectedItem = "1"
+                          End Sub, True)
+        Finally
+            evtGo.Set()
+        End Try
+        Assert.Equal({If(bOnTop, "0", "1"), "0", "1"}, {"AlwaysOnTop", "DefaultFullScreen", "DefaultScreen"}.Select(Function(k) Setting("CDGWindow", k)))
+        App.WaitForCdg(Function(w) w.bAlwaysOnTop = Not bOnTop, "the CDG window to take the new setting")
+
+        ' Reset deletes the CDG window's settings, and the window goes back to its first place.
+        App.InOptions(Sub(fo)
+                          fo.tcTabs.SelectedTab = fo.tpPlayer
+                          fo.cbResetCDGWindow.Checked = True
+                      End Sub, True)
+        Assert.Equal({"(none)", "(none)"}, {Setting("CDGWindow", "DefaultScreen"), Setting("CDGWindow", "DefaultFullScreen")})
+        App.WaitForCdg(Function(w) Not bResetCDGScreenPos AndAlso w.Location = New Point(20, 20), "the CDG window to go back to its first place")
+    End Sub
+
+    <Fact>
     Public Sub OnlyTwentySoundboardEntriesAreTaken()
         For i As Integer = 1 To 20
             SaveSetting(App.Product, "SoundboardFiles", "FileName" & i, "/sounds/" & i & ".wav")
