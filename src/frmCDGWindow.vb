@@ -28,8 +28,8 @@ Public Class frmCDGWindow
     Private Const SWP_NOSIZE As Integer = 1
     Private Const SWP_NOMOVE As Integer = 2
 
-    Private Shared ReadOnly HWND_TOPMOST As IntPtr
-    Private Shared ReadOnly HWND_NOTOPMOST As IntPtr
+    Private Shared ReadOnly HWND_TOPMOST As New IntPtr(-1)
+    Private Shared ReadOnly HWND_NOTOPMOST As New IntPtr(-2)
 
     <DllImport("user32.dll", EntryPoint:="SetWindowPos", SetLastError:=True)> _
     Private Shared Function SetWindowPos(ByVal hWnd As IntPtr,
@@ -114,7 +114,7 @@ Public Class frmCDGWindow
             TopMost = True
         Else
             FormBorderStyle = FormBorderStyle.Sizable
-            TopMost = False
+            TopMost = bAlwaysOnTop
         End If
     End Sub
 
@@ -283,6 +283,7 @@ Public Class frmCDGWindow
         Dim bmp As New Bitmap(img.Width, img.Height, Imaging.PixelFormat.Format16bppRgb555)
         Dim gr As Graphics = Graphics.FromImage(bmp)
         gr.DrawImage(img, New Rectangle(0, 0, img.Width, img.Height))
+        gr.Dispose()
         Return bmp
     End Function
 

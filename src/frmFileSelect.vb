@@ -44,6 +44,7 @@ Public Class frmFileSelect
         DelCmdFile.Parameters.Clear()
         DelCmdFile.Parameters.AddWithValue("@Location", txtFileName.Text)
         DelCmdFile.ExecuteNonQuery()
+        DelCmdFile.Dispose()
 
         InsCmdFile = New OleDb.OleDbCommand
 
@@ -121,7 +122,7 @@ Public Class frmFileSelect
 
         '' Checking For new singer name
         'Might not want to add new singer names to the SINGERS database automaticlly, or have a user selectable option
-        If Not cbSinger.Items.Contains(cbSinger.Text) Then
+        If Not cbSinger.Items.Contains(cbSinger.Text.Trim) Then
             ' This runs before the song save and before the playlist row is added, so the singer
             ' is stored even if a later step fails.
             AddSingerToDatabase(cbSinger.Text.Trim)

@@ -84,11 +84,12 @@ Public Class frmImport
     End Sub
     Private Sub frmImport_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ' The status label doubles as a busy flag: it is non-empty while a search, import or
-        ' cleanup runs, so closing waits here and keeps pumping messages until that work clears
-        ' it.
-        Do While lblImportStatus.Text <> "" 'imp status 
-            Application.DoEvents()
-        Loop
+        ' cleanup runs. That work is lower on this stack, pumping messages, and can't clear it
+        ' until this handler returns, so the dialog stays open until the work is done.
+        If lblImportStatus.Text <> "" Then 'imp status 
+            e.Cancel = True
+            Return
+        End If
         lvSearchResults.Items.Clear()
         lblSongCount.Text = "0"
         EnableFormComponents()
@@ -145,7 +146,7 @@ Public Class frmImport
         lvSearchResults.Items.Clear()
         ' Trims the buffer to the number of songs stored, dropping the unused empty slots before
         ' AddRange.
-        Array.Resize(lviTmpItems, intSongSearchCount)
+        Array.Resize(lviTmpItems, Math.Min(intSongSearchCount, MAX_SONG_SEARCH_RESULT_COUNT))
         lvSearchResults.Items.AddRange(lviTmpItems)
         lvSearchResults.EndUpdate()
         EnableFormComponents()
@@ -199,7 +200,7 @@ Public Class frmImport
         intFileCount = 0
         Dim di As New IO.DirectoryInfo(strFilePathToSearch)
         For Each cFile In di.GetFiles
-            If cFile.Extension = ".zip" Or cFile.Extension = ".cdg" Then
+            If cFile.Extension.ToLower = ".zip" Or cFile.Extension.ToLower = ".cdg" Then
                 intFileCount += 1
             End If
         Next
@@ -216,10 +217,10 @@ Public Class frmImport
         Dim di As New IO.DirectoryInfo(strFilePathToSearch)
 
         For Each cFile In di.GetFiles
-            If cFile.Extension = ".zip" Then
+            If cFile.Extension.ToLower = ".zip" Then
                 pbProgress.Increment(1)
                 AddSongToImportList(cFile.FullName)
-            ElseIf cFile.Extension = ".cdg" Then
+            ElseIf cFile.Extension.ToLower = ".cdg" Then
                 ' A .cdg is treated as playable only when an .mp3 with the same base name sits in
                 ' the same folder.
                 If Not mAlwaysAskAddWithoutMP3 = ALWAYS_ASK_ADD_WITOUT_MP3_NO And Not IO.File.Exists(cFile.DirectoryName & "\" & IO.Path.GetFileNameWithoutExtension(cFile.FullName) & ".mp3") Then
@@ -332,6 +333,8 @@ Public Class frmImport
                 lvSearchResults.Items.Remove(lviTmpItem)
             Next
             lvSearchResults.EndUpdate()
+            intSongSearchCount = lvSearchResults.Items.Count
+            lblSongCount.Text = intSongSearchCount.ToString
             lblImportStatus.Text = ""
         End If
 
@@ -378,6 +381,7 @@ Public Class frmImport
                 ' survive.
                 cmdDeleteSongsCommand.Parameters.AddWithValue("@SongID", rdrReader("SongID").ToString)
                 cmdDeleteSongsCommand.ExecuteNonQuery()
+                cmdDeleteSongsCommand.Dispose()
                 pbProgress.Increment(1)
             End While
             cmdKeepOldestCommand.CommandText = strKeepOldestquery
@@ -386,7 +390,9 @@ Public Class frmImport
             rdrReader.Close()
             rdrReader = cmdKeepOldestCommand.ExecuteReader
         Loop
+        rdrReader.Close()
         cmdKeepOldestCommand.Dispose()
+        cmdTotalCountCommand.Dispose()
         lblImportStatus.Text = ""
         Return (0)
     End Function

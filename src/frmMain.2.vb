@@ -47,11 +47,12 @@ Partial Public Class frmMain
             mPaused = False
             ' Skips BASS.NET's check that the native bass.dll version matches.
             BassNet.OmitCheckVersion = True
-            ' Default output device (-1) at 44100 Hz, tied to this form's window handle.
-            Bass.BASS_Init(-1, _
+            ' Default output device (-1) at 44100 Hz, tied to this form's window handle. A failure
+            ' comes back as False, and goes to the message below.
+            If Not Bass.BASS_Init(-1, _
                            44100, _
                            Un4seen.Bass.BASSInit.BASS_DEVICE_DEFAULT, _
-                           Me.Handle)
+                           Me.Handle) Then Throw New Exception(Bass.BASS_ErrorGetCode.ToString)
             mBassInitalized = True
         Catch ex As Exception
             MsgBox("Unable to initialize the audio playback system.")
@@ -81,9 +82,9 @@ Partial Public Class frmMain
                 If MessageBox.Show("There was an error accessing the driver needed for the database connection.  This may be beause the required database driver files are not present on this computer.  Click yes to install the Microsoft Access Database Engine Driver 2010, required for " & Application.ProductName & ".  Click No to exit the program.", _
                                     Application.ProductName & " - Error Accessing Database Driver", _
                                     MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
-                    ' The relative path resolves against the current working directory, and Shell
-                    ' waits until the installer exits before the restart.
-                    Shell(".\AccessDatabaseEngine.exe", AppWinStyle.NormalFocus, True)
+                    ' The installer is looked for beside the program, and Shell waits until it
+                    ' exits before the restart.
+                    Shell("""" & Application.StartupPath & "\AccessDatabaseEngine.exe""", AppWinStyle.NormalFocus, True)
                     MessageBox.Show("The driver installer has completed.  " & Application.ProductName & " will now restart.", "Application Restarting")
                     Application.Restart()
                 Else

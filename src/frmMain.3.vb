@@ -438,7 +438,7 @@ Partial Public Class frmMain
             btnPlayerPlay_Click_2(sender, e)
         Else
             tbrPlayerSongPosition.Maximum = Convert.ToInt32(txtPlaylistInterval.Text.Replace("s", ""))
-            If intTimerCount <= tbrPlayerSongPosition.Maximum Then tbrPlayerSongPosition.Value = intTimerCount
+            If intTimerCount / 1000 <= tbrPlayerSongPosition.Maximum Then tbrPlayerSongPosition.Value = intTimerCount \ 1000
             ' Convert.ToInt32 rounds to the nearest value with ties to even, so 1500 ms shows 0:02
             ' and 2500 ms also shows 0:02.
             lblPlayerCurrentPosition.Text = "0:" + Convert.ToInt32(intTimerCount / 1000).ToString.PadLeft(2, "0")
@@ -477,9 +477,9 @@ Partial Public Class frmMain
         mCDGFileName = ""
         mMP3FileName = ""
 
-        ' The extension tests are case-sensitive. ".ZIP" or ".CDG" falls through to Exit Sub and
-        ' leaves no file names to play.
-        If Regex.IsMatch(strPlayerCurrentFile, "\.zip$") Then
+        ' The extension tests ignore case. Any other file falls through to Exit Sub and leaves no
+        ' file names to play.
+        If Regex.IsMatch(strPlayerCurrentFile, "\.zip$", RegexOptions.IgnoreCase) Then
             ' Each archive gets its own random subfolder, so extractions from different songs stay
             ' apart.
             tempSubDi = System.IO.Path.GetTempPath() + System.IO.Path.GetRandomFileName
@@ -487,7 +487,7 @@ Partial Public Class frmMain
             mTempDir = tempSubDi
             cdgFileName = Unzip.UnzipMP3GFiles(strPlayerCurrentFile, tempSubDi)
 
-        ElseIf Regex.IsMatch(strPlayerCurrentFile, "\.cdg$") Then
+        ElseIf Regex.IsMatch(strPlayerCurrentFile, "\.cdg$", RegexOptions.IgnoreCase) Then
             cdgFileName = strPlayerCurrentFile
         Else
             Exit Sub
@@ -495,7 +495,7 @@ Partial Public Class frmMain
 
         ' For example, "song.cdg" becomes "song.mp3". The MP3 must sit beside the CDG with the
         ' same base name.
-        mp3FileName = Regex.Replace(cdgFileName, "\.cdg$", ".mp3")
+        mp3FileName = Regex.Replace(cdgFileName, "\.cdg$", ".mp3", RegexOptions.IgnoreCase)
 
         ' Without a matching MP3, both stored names stay empty.
         If File.Exists(mp3FileName) Then
@@ -775,9 +775,9 @@ Partial Public Class frmMain
                 .CompositingMode = Drawing2D.CompositingMode.SourceOver
                 .CompositingQuality = Drawing2D.CompositingQuality.HighSpeed
 
-                Dim UpperRightCorner As New Point(pbPreview.Location.X + pbPreview.Width, pbPreview.Location.Y)
-                Dim LowerLeftCorner As New Point(pbPreview.Location.X, (pbPreview.Location.Y + pbPreview.Height))
-                Dim destPoints As Point() = {pbPreview.Location, UpperRightCorner, LowerLeftCorner}
+                Dim UpperRightCorner As New Point(pbPreview.Width, 0)
+                Dim LowerLeftCorner As New Point(0, pbPreview.Height)
+                Dim destPoints As Point() = {Point.Empty, UpperRightCorner, LowerLeftCorner}
                 ' The three points are upper-left, upper-right and lower-left, and GDI+ derives
                 ' the fourth corner. mCDGFile must be set whenever mStop is False.
                 .DrawImage(mCDGFile.RGBImage, destPoints)

@@ -532,7 +532,7 @@ Public Class frmOptions
 
             ' The recovery copy goes in the startup folder and is named by the current time down
             ' to the second. A copy made within the same second replaces the earlier one.
-            strDBBackup = Application.StartupPath & "\SongRepository_" & DateTime.Now.ToString("yyyyMMdd_hhmmss") & ".accdb"
+            strDBBackup = Application.StartupPath & "\SongRepository_" & DateTime.Now.ToString("yyyyMMdd_HHmmss") & ".accdb"
             If MessageBox.Show("You are about to overwrite the live database in '" + DatabasePath + "' with a backup file in '" + dlgRestore.FileName + "'.  A backup of the existing database will be made to '" + strDBBackup + "'.  Are you sure you wish to continue?", "Confirm Restore Action", MessageBoxButtons.YesNo) = MsgBoxResult.No Then
                 Exit Sub
             End If
@@ -584,13 +584,13 @@ Public Class frmOptions
                 objSW.WriteLine("""Song Name"",""Artist"",""Album"",""Disk"",""Disk Number""")
                 Count = 0
                 While drSong.Read
-                    ' Every field is wrapped in double quotes. ToString turns a database null into
-                    ' an empty string.
-                    strTemp = """" & CStr(drSong.Item("SongName").ToString & """,")
-                    strTemp = strTemp & """" & CStr(drSong.Item("Artist").ToString & """,")
-                    strTemp = strTemp & """" & CStr(drSong.Item("Album").ToString & """,")
-                    strTemp = strTemp & """" & CStr(drSong.Item("Disk").ToString & """,")
-                    strTemp = strTemp & """" & CStr(drSong.Item("DiskNumber").ToString & """")
+                    ' Every field is wrapped in double quotes, and a quote inside it is doubled.
+                    ' ToString turns a database null into an empty string.
+                    strTemp = """" & CStr(drSong.Item("SongName").ToString.Replace("""", """""") & """,")
+                    strTemp = strTemp & """" & CStr(drSong.Item("Artist").ToString.Replace("""", """""") & """,")
+                    strTemp = strTemp & """" & CStr(drSong.Item("Album").ToString.Replace("""", """""") & """,")
+                    strTemp = strTemp & """" & CStr(drSong.Item("Disk").ToString.Replace("""", """""") & """,")
+                    strTemp = strTemp & """" & CStr(drSong.Item("DiskNumber").ToString.Replace("""", """""") & """")
                     objSW.WriteLine(strTemp)
                     ' Count covers data rows only, not the header line.
                     Count += 1
@@ -604,6 +604,8 @@ Public Class frmOptions
                 Me.Cursor = Cursors.Default
                 MessageBox.Show(Count.ToString & " Song Entries Successfully Exported To '" & dlgSaveCSV.FileName & "'.", "Export Successful")
             Catch ex As Exception
+                If objSW IsNot Nothing Then objSW.Close()
+                If drSong IsNot Nothing Then drSong.Close()
                 Me.Cursor = Cursors.Default
                 MessageBox.Show(ex.Message, "Export Failed")
             End Try

@@ -63,9 +63,7 @@ Public Class frmSingerEdit
         If txtNewSinger.Text.Trim <> "" Then
 
             'Check to see if this singer exists
-            cmdAdd.CommandText = "SELECT * FROM SingerList WHERE SingerName like '%' + ? + '%'"
-            ' The LIKE pattern matches any name containing the typed text, so 'Ann' is refused
-            ' when 'Joanne' exists.
+            cmdAdd.CommandText = "SELECT * FROM SingerList WHERE SingerName = ?"
             cmdAdd.Parameters.AddWithValue("@singername", txtNewSinger.Text.Trim)
             Dim dr As OleDbDataReader
             dr = cmdAdd.ExecuteReader()

@@ -86,7 +86,7 @@ Public Class frmSingerSelect
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         ' A typed name with no exact, case-sensitive match in the list is saved as a new singer.
-        If cbSinger.Items.Contains(cbSinger.Text) = False Then
+        If cbSinger.Items.Contains(cbSinger.Text.Trim) = False Then
             AddSingerToDatabase(cbSinger.Text.Trim)
         End If
         ' Subitem order must match the playlist columns: singer, song, artist, key, file, type.

@@ -48,6 +48,13 @@ Public Class CdgTests
         Threading.Thread.Sleep(200)
         Assert.Equal({"Playing", "True", RED.ToString}, App.Cdg(Function(w) {bCDGScreenMode, w.Visible.ToString, App.MiddleColour(w.pbCDGScreen).ToString}))
         Assert.Equal(RED, App.Get(Function() App.MiddleColour(App.Main.pbPreview)))
+        ' The preview fills its own box wherever the box sits in its panel.
+        Dim ptPreview As Point = App.Get(Function() App.Main.pbPreview.Location)
+        Assert.Equal(RED, App.Get(Function()
+                                      App.Main.pbPreview.Location = New Point(App.Main.pbPreview.Width \ 2 + 10, App.Main.pbPreview.Height \ 2 + 10)
+                                      Return App.MiddleColour(App.Main.pbPreview)
+                                  End Function))
+        App.Run(Sub() App.Main.pbPreview.Location = ptPreview)
 
         App.WaitFor(Function() currentpos > 2100, "the tile's time")
         Threading.Thread.Sleep(200)

@@ -19,13 +19,14 @@ Public Class ImportTests
 
     <Fact>
     Public Sub ImportListsSongFilesAndLeavesOneRowPerLocation()
-        Dim strZip As String = Path.Combine(strFolder, "SC1-01 - Band - One.zip")
-        Dim strCdg As String = Path.Combine(strFolder, "sub", "Band - Three.cdg")
+        Dim strZip As String = Path.Combine(strFolder, "SC1-01 - Band - One.ZIP")
+        Dim strCdg As String = Path.Combine(strFolder, "sub", "Band - Three.CDG")
         File.WriteAllBytes(strZip, {})
         File.WriteAllBytes(Path.Combine(strFolder, "Two.cdg"), {})
         File.WriteAllBytes(strCdg, {})
         File.WriteAllBytes(Path.ChangeExtension(strCdg, ".mp3"), {})
         Dim lstCounts As New List(Of String)
+        Dim bClosed As Boolean
 
         App.Run(Sub() App.Main.btnSearchImport.PerformClick(),
                 App.Drive(Sub(f)
@@ -33,8 +34,14 @@ Public Class ImportTests
                               fi.txtSearchPath.Text = strFolder
                               fi.cbLoadSubdirectories.Checked = False
                               fi.btnSearch.PerformClick()
+                              ' A close while the search runs waits for it to finish.
+                              AddHandler fi.FormClosed, Sub() bClosed = True
+                              AddHandler fi.lblImportStatus.TextChanged, Sub()
+                                                                             If fi.lblImportStatus.Text = "Searching Files" AndAlso Not bClosed Then fi.BeginInvoke(New Action(AddressOf fi.Close))
+                                                                         End Sub
                               fi.btnSearch.PerformClick()
-                              lstCounts.Add(fi.lblSongCount.Text)
+                              lstCounts.Add(fi.lblSongCount.Text & "/" & fi.Visible)
+                              bClosed = True
                               fi.cbLoadSubdirectories.Checked = True
                               fi.btnSearch.PerformClick()
                               lstCounts.Add(fi.lblSongCount.Text)
@@ -50,7 +57,7 @@ Public Class ImportTests
                           End Sub),
                 App.Click("No"), App.Click("OK"), App.Click("OK"), App.Click("OK"))
 
-        Assert.Equal({"1", "2", "One/Band/SC1|Three/Band/", "1"}, lstCounts)
+        Assert.Equal({"1/True", "2", "One/Band/SC1|Three/Band/", "1"}, lstCounts)
         Assert.StartsWith("Could not locate a corresponding MP3 file for '" & Path.Combine(strFolder, "Two.cdg"), App.Messages(1))
         Assert.Equal({"Imported 2 songs into the database.", "Imported 2 songs into the database.", "Imported 1 songs into the database."}, App.Messages.Skip(2))
         Assert.Equal({strZip, strCdg}, Locations())
@@ -97,7 +104,7 @@ Public Class ImportTests
     End Sub
 
     <Fact>
-    Public Sub SingersAreAddedUnlessContainedAndTheTickedOnesDeleted()
+    Public Sub SingersAreAddedUnlessTheNameExistsAndTheTickedOnesDeleted()
         Dim lstLists As New List(Of String)
         App.Run(Sub() App.Main.btnSearchFiles.PerformClick(),
                 App.Drive(Sub(f)
@@ -108,7 +115,7 @@ Public Class ImportTests
                           End Sub),
                 App.Drive(Sub(f)
                               Dim se As frmSingerEdit = CType(f, frmSingerEdit)
-                              For Each strName As String In {"Joanne", "Ann", "Bob", "Carl"}
+                              For Each strName As String In {"Joanne", "Ann", "Bob", "Carl", "Ann"}
                                   se.txtNewSinger.Text = strName
                                   se.btnAdd.PerformClick()
                               Next
@@ -121,7 +128,7 @@ Public Class ImportTests
                           End Sub),
                 App.Click("OK"))
         Assert.Equal("Singer 'Ann' already exists", App.Messages(2))
-        Assert.Equal({"Bob|Carl|Joanne", "Bob", "Bob"}, lstLists)
+        Assert.Equal({"Ann|Bob|Carl|Joanne", "Ann|Joanne", "Ann|Joanne"}, lstLists)
     End Sub
 
 End Class

@@ -12,7 +12,7 @@ Public Class OptionsDatabaseTests
 
     <Fact>
     Public Sub BacksUpExportsPurgesAndRestoresTheSongs()
-        App.Sql("INSERT INTO SongList (SongName, Artist, Album, Disk, DiskNumber, Location) VALUES ('Waterloo', 'Abba', 'Gold', 'SC8125', '05', '/songs/a.zip')")
+        App.Sql("INSERT INTO SongList (SongName, Artist, Album, Disk, DiskNumber, Location) VALUES ('Waterloo', 'Abba', 'Gold ""Hits""', 'SC8125', '05', '/songs/a.zip')")
         Dim strBackup As String = Path.Combine(App.Folder, "backup-" & Guid.NewGuid.ToString("N") & ".accdb")
         Dim strCsv As String = Path.ChangeExtension(strBackup, ".csv")
 
@@ -27,7 +27,7 @@ Public Class OptionsDatabaseTests
                   App.Click("Yes"))
         Assert.Equal("The database '" & DatabasePath & "' was successfully backed up to '" & strBackup & "'.", App.Messages(2))
         Assert.Equal("1 Song Entries Successfully Exported To '" & strCsv & "'.", App.Messages(4))
-        Assert.Equal({"""Song Name"",""Artist"",""Album"",""Disk"",""Disk Number""", """Waterloo"",""Abba"",""Gold"",""SC8125"",""05"""}, File.ReadAllLines(strCsv))
+        Assert.Equal({"""Song Name"",""Artist"",""Album"",""Disk"",""Disk Number""", """Waterloo"",""Abba"",""Gold """"Hits"""""",""SC8125"",""05"""}, File.ReadAllLines(strCsv))
         Assert.Equal(0, App.Sql("SELECT * FROM SongList").Rows.Count)
 
         App.Messages.Clear()

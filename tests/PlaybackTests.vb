@@ -107,7 +107,7 @@ Public Class PlaybackTests
     <Fact>
     Public Sub AZipSongPlaysFromItsExtractedPairWhichIsRemovedAfterIt()
         Dim strCdg As String = WriteSong(strFolder, "Zipped", 1)
-        Dim strZip As String = Path.Combine(strFolder, "SC1-01 - Band - Zipped.zip")
+        Dim strZip As String = Path.Combine(strFolder, "SC1-01 - Band - Zipped.ZIP")
         WriteZip(strZip, strCdg, Path.ChangeExtension(strCdg, ".mp3"))
         App.Queue(strZip)
         App.Post(Sub() App.Main.btnPlayerPlay.PerformClick())
