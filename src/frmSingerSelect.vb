@@ -85,7 +85,8 @@ Public Class frmSingerSelect
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
-        ' A typed name with no exact, case-sensitive match in the list is saved as a new singer.
+        ' A typed name whose trimmed text has no exact, case-sensitive match in the list is saved
+        ' as a new singer.
         If cbSinger.Items.Contains(cbSinger.Text.Trim) = False Then
             AddSingerToDatabase(cbSinger.Text.Trim)
         End If

@@ -34,7 +34,7 @@ Public Class ImportTests
                               fi.txtSearchPath.Text = strFolder
                               fi.cbLoadSubdirectories.Checked = False
                               fi.btnSearch.PerformClick()
-                              ' A close while the search runs waits for it to finish.
+                              ' A close while the search runs is refused, and the search finishes.
                               AddHandler fi.FormClosed, Sub() bClosed = True
                               AddHandler fi.lblImportStatus.TextChanged, Sub()
                                                                              If fi.lblImportStatus.Text = "Searching Files" AndAlso Not bClosed Then fi.BeginInvoke(New Action(AddressOf fi.Close))
