@@ -2,7 +2,7 @@ Imports System.Data.OleDb
 Imports CDGNet
 Imports System.Runtime.InteropServices
 Imports System.IO.Path
-Imports Bass.Net
+Imports Un4seen.Bass
 Imports ICSharpCode.SharpZipLib.Zip
 
 Partial Public Class frmMain
