@@ -64,7 +64,7 @@ Public Class frmCDGWindow
     ''' Child controls cover the whole form, so a double-click on any of them toggles full screen
     ''' too.
     ''' </summary>
-    Private Sub PictureBox1_DoubleClick(sender As Object, e As System.EventArgs) Handles pbCDGScreen.DoubleClick, lblNextSong.DoubleClick, lblNextSinger.DoubleClick, lblCustomMessage.DoubleClick, pbIntermission.DoubleClick
+    Private Sub pbCDGScreen_DoubleClick(sender As Object, e As System.EventArgs) Handles pbCDGScreen.DoubleClick, lblNextSong.DoubleClick, lblNextSinger.DoubleClick, lblCustomMessage.DoubleClick, pbIntermission.DoubleClick
         AutoSizeWindow()
     End Sub
 
@@ -163,7 +163,7 @@ Public Class frmCDGWindow
 
     End Sub
 
-    Private Sub FullScreenToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles tsmiFullScreenToggle.Click
+    Private Sub tsmiFullScreenToggle_Click(sender As System.Object, e As System.EventArgs) Handles tsmiFullScreenToggle.Click
 
         ' This raises the form's DoubleClick, which is handled by CDGWindow_DoubleClick and
         ' toggles full screen.

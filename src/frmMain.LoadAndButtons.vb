@@ -12,7 +12,7 @@ Partial Public Class frmMain
 
 #Region "Form Loading and Closing Functions"
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         lblPlayerVolDisplay.Text = intPlayerVolumeLevel.ToString
         txtPlaylistInterval.Text = GetSetting(Application.ProductName, "PlayerSettings", "IntervalTime", "20s")
 
@@ -34,7 +34,7 @@ Partial Public Class frmMain
         ' These handlers run after both values are read from the registry, so they act on the
         ' loaded state.
         tsmiShowCDGView_Click(sender, e)
-        ShowFrameRateToolStripMenuItem_Click(sender, e)
+        tsmiFrameRate_Click(sender, e)
 
         LoadSoundBoard()
 
@@ -144,7 +144,7 @@ Partial Public Class frmMain
         frmImport.ShowDialog()
 
     End Sub
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearchFiles.Click
+    Private Sub btnSearchFiles_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearchFiles.Click
         frmFileSelect.ShowDialog()
     End Sub
     Private Sub btnSearchYouTube_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -210,7 +210,7 @@ Partial Public Class frmMain
             lvPlayList.Items.Remove(lvPlayList.Items(0))
 
             ' Playback resumes only if a song was playing before the click.
-            If bWasPlaying Then btnPlayerPlay_Click_2(sender, e)
+            If bWasPlaying Then btnPlayerPlay_Click(sender, e)
 
         End If
     End Sub
@@ -239,7 +239,7 @@ Partial Public Class frmMain
             LoadPreviousSong(frmHistory.lvPlayListHistory.Items(frmHistory.lvPlayListHistory.Items.Count - 1))
             frmHistory.lvPlayListHistory.Items.Remove(frmHistory.lvPlayListHistory.Items(frmHistory.lvPlayListHistory.Items.Count - 1))
 
-            If bWasPlaying Then btnPlayerPlay_Click_2(sender, e)
+            If bWasPlaying Then btnPlayerPlay_Click(sender, e)
 
         End If
 
@@ -247,7 +247,7 @@ Partial Public Class frmMain
 
 
     End Sub
-    Private Sub btnPlayerPlay_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPlayerPlay.Click
+    Private Sub btnPlayerPlay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPlayerPlay.Click
 
         If mPaused = True Then
             Pause()
@@ -287,7 +287,7 @@ Partial Public Class frmMain
 
         End If
     End Sub
-    Public Sub btnPlayerStop_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPlayerStop.Click
+    Public Sub btnPlayerStop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPlayerStop.Click
         StopIntervalTimer()
         If Not mStop Then
             StopPlayback()

@@ -359,7 +359,7 @@ Partial Public Class frmMain
                 'Since a song load was requested and the record exists, checkbox autoload at requests end is being ignored and
                 'the song is automatically being loaded into the player but not playing.
                 If cbPlaylistAuto.Checked = True Then
-                    ' With auto play on, the interval countdown starts and Timer1_Tick starts the
+                    ' With auto play on, the interval countdown starts and tmrPlayer_Tick starts the
                     ' song when it runs out. Otherwise the song waits, loaded but stopped.
                     StartIntervalTimer()
                 Else
@@ -428,14 +428,14 @@ Partial Public Class frmMain
     End Sub
 
     'The timer that controls the interval play section
-    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles tmrPlayer.Tick
+    Private Sub tmrPlayer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles tmrPlayer.Tick
         ' For example, with a 250 ms timer and "30s" in the box, the song starts on the 120th
         ' tick, at 30000 ms.
         intTimerCount += tmrPlayer.Interval
 
         'Condition is here because Strings don't compare to <, >, or = numbers.  If string is changed to integer then the s must be removed.
         If intTimerCount / 1000 >= Convert.ToInt32(txtPlaylistInterval.Text.Replace("s", "")) Then
-            btnPlayerPlay_Click_2(sender, e)
+            btnPlayerPlay_Click(sender, e)
         Else
             tbrPlayerSongPosition.Maximum = Convert.ToInt32(txtPlaylistInterval.Text.Replace("s", ""))
             If intTimerCount / 1000 <= tbrPlayerSongPosition.Maximum Then tbrPlayerSongPosition.Value = intTimerCount \ 1000
@@ -649,7 +649,7 @@ Partial Public Class frmMain
         lblSearchResultsCount.Visible = True
     End Sub
 
-    Private Sub btnSearchDatabase_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtSearchDatabase.KeyPress
+    Private Sub txtSearchDatabase_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtSearchDatabase.KeyPress
         ' Pressing Enter takes the same path as clicking Search.
         If e.KeyChar = ChrW(Keys.Enter) Then
             btnSearchDatabase.PerformClick()
@@ -748,7 +748,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub ShowFrameRateToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiFrameRate.Click
+    Private Sub tsmiFrameRate_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiFrameRate.Click
         If tsmiFrameRate.Checked = True Then
             tsmiFrameRate.Checked = False
             lblFrameRate.Visible = False
@@ -785,7 +785,7 @@ Partial Public Class frmMain
         End With
     End Sub
 
-    Private Sub Button6_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnPlaylistClear.Click
+    Private Sub btnPlaylistClear_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnPlaylistClear.Click
         If lvPlayList.Items.Count > 0 Then
             If (MessageBox.Show("Are you sure you want to remove all songs from the playlist?", "Clear Playlist", MessageBoxButtons.OKCancel) = DialogResult.OK) Then
                 lvPlayList.Items.Clear()

@@ -240,7 +240,7 @@ Partial Public Class frmMain
             ' Playback resumes only if a song was playing before the double-click. A stopped
             ' player stays stopped with the new song loaded.
             If bIsPlaying Then
-                btnPlayerPlay_Click_2(sender, e)
+                btnPlayerPlay_Click(sender, e)
             End If
 
         End If
@@ -313,7 +313,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub btnSB1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSB1.Click, btnSB2.Click, btnSB3.Click, btnSB4.Click, btnSB5.Click, btnSB6.Click, btnSB7.Click, btnSB8.Click, btnSB9.Click, btnSB10.Click, btnSB11.Click, btnSB12.Click, btnSB13.Click, btnSB14.Click, btnSB15.Click, btnSB16.Click, btnSB17.Click, btnSB18.Click, btnSB19.Click, btnSB20.Click
+    Private Sub btnSB_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSB1.Click, btnSB2.Click, btnSB3.Click, btnSB4.Click, btnSB5.Click, btnSB6.Click, btnSB7.Click, btnSB8.Click, btnSB9.Click, btnSB10.Click, btnSB11.Click, btnSB12.Click, btnSB13.Click, btnSB14.Click, btnSB15.Click, btnSB16.Click, btnSB17.Click, btnSB18.Click, btnSB19.Click, btnSB20.Click
         ' Any clip already playing is stopped first, so clips never overlap, even when the new
         ' file is missing.
         SBPlayer.controls.stop()

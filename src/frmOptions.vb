@@ -298,7 +298,7 @@ Public Class frmOptions
     End Sub
 
 
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbCDGOnTop.CheckedChanged
+    Private Sub cbCDGOnTop_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbCDGOnTop.CheckedChanged
 
     End Sub
 
