@@ -101,7 +101,7 @@ Partial Class frmMain
     Friend WithEvents tsmiFrameRate As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
     Friend WithEvents btnPlayerClear As System.Windows.Forms.Button
-    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents lblMute As System.Windows.Forms.Label
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents ImageList2 As System.Windows.Forms.ImageList
     Friend WithEvents tmrPlayerDisplay As System.Windows.Forms.Timer

@@ -50,7 +50,7 @@ Partial Class frmMain
         Me.lblPlayerCurrentPosition = New System.Windows.Forms.Label()
         Me.lblPlayerSongLength = New System.Windows.Forms.Label()
         Me.Label12 = New System.Windows.Forms.Label()
-        Me.Label3 = New System.Windows.Forms.Label()
+        Me.lblMute = New System.Windows.Forms.Label()
         Me.ImageList2 = New System.Windows.Forms.ImageList(Me.components)
         Me.lblPlayerKeyDisplay = New System.Windows.Forms.Label()
         Me.Label2 = New System.Windows.Forms.Label()
@@ -603,7 +603,7 @@ Partial Class frmMain
         Me.pnlPlayerScreen.Controls.Add(Me.lblPlayerCurrentPosition)
         Me.pnlPlayerScreen.Controls.Add(Me.lblPlayerSongLength)
         Me.pnlPlayerScreen.Controls.Add(Me.Label12)
-        Me.pnlPlayerScreen.Controls.Add(Me.Label3)
+        Me.pnlPlayerScreen.Controls.Add(Me.lblMute)
         Me.pnlPlayerScreen.Controls.Add(Me.lblPlayerKeyDisplay)
         Me.pnlPlayerScreen.Controls.Add(Me.Label2)
         Me.pnlPlayerScreen.Controls.Add(Me.Label6)
@@ -702,19 +702,19 @@ Partial Class frmMain
         Me.Label12.TabIndex = 49
         Me.Label12.Text = "TIME"
         '
-        'Label3
+        'lblMute
         '
-        Me.Label3.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Label3.ForeColor = System.Drawing.Color.Black
-        Me.Label3.ImageKey = "audio-card-right.png"
-        Me.Label3.ImageList = Me.ImageList2
-        Me.Label3.Location = New System.Drawing.Point(416, 16)
-        Me.Label3.Name = "Label3"
-        Me.Label3.Padding = New System.Windows.Forms.Padding(16)
-        Me.Label3.Size = New System.Drawing.Size(32, 24)
-        Me.Label3.TabIndex = 40
-        Me.Label3.TextAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.ttHelp.SetToolTip(Me.Label3, "Mute On/Off")
+        Me.lblMute.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.lblMute.ForeColor = System.Drawing.Color.Black
+        Me.lblMute.ImageKey = "audio-card-right.png"
+        Me.lblMute.ImageList = Me.ImageList2
+        Me.lblMute.Location = New System.Drawing.Point(416, 16)
+        Me.lblMute.Name = "lblMute"
+        Me.lblMute.Padding = New System.Windows.Forms.Padding(16)
+        Me.lblMute.Size = New System.Drawing.Size(32, 24)
+        Me.lblMute.TabIndex = 40
+        Me.lblMute.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.ttHelp.SetToolTip(Me.lblMute, "Mute On/Off")
         '
         'ImageList2
         '

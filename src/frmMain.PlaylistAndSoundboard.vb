@@ -327,16 +327,16 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub Label3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label3.Click
+    Private Sub lblMute_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblMute.Click
         ' The flag is changed before AdjustVolume(0) is called, so the zero step runs with the new
         ' mute state.
         If Mute_Active Then
             ' Image 7 is shown when mute is turned off, and image 8 when it is turned on.
-            Label3.Image = ImageList2.Images(7)
+            lblMute.Image = ImageList2.Images(7)
             Mute_Active = False
             AdjustVolume(0)
         Else
-            Label3.Image = ImageList2.Images(8)
+            lblMute.Image = ImageList2.Images(8)
             Mute_Active = True
             AdjustVolume(0)
         End If

@@ -31,7 +31,7 @@ Partial Class frmOptions
         Me.btnDBBackup = New System.Windows.Forms.Button
         Me.Label1 = New System.Windows.Forms.Label
         Me.btnDBExport = New System.Windows.Forms.Button
-        Me.Button1 = New System.Windows.Forms.Button
+        Me.btnDBPurge = New System.Windows.Forms.Button
         Me.Label4 = New System.Windows.Forms.Label
         Me.tpSoundboard = New System.Windows.Forms.TabPage
         Me.btnSBAdd = New System.Windows.Forms.Button
@@ -48,12 +48,12 @@ Partial Class frmOptions
         Me.btnAddBG = New System.Windows.Forms.Button
         Me.btnRemoveMusic = New System.Windows.Forms.Button
         Me.btnAddMusic = New System.Windows.Forms.Button
-        Me.Button8 = New System.Windows.Forms.Button
-        Me.Button7 = New System.Windows.Forms.Button
-        Me.Button6 = New System.Windows.Forms.Button
-        Me.Button5 = New System.Windows.Forms.Button
-        Me.Button4 = New System.Windows.Forms.Button
-        Me.Button3 = New System.Windows.Forms.Button
+        Me.btnMsgColor = New System.Windows.Forms.Button
+        Me.btnSongColor = New System.Windows.Forms.Button
+        Me.btnSingerColor = New System.Windows.Forms.Button
+        Me.btnMsgFont = New System.Windows.Forms.Button
+        Me.btnSongFont = New System.Windows.Forms.Button
+        Me.btnSingerFont = New System.Windows.Forms.Button
         Me.cbIntermissionRandomMusic = New System.Windows.Forms.CheckBox
         Me.cbIntermissionRandomImage = New System.Windows.Forms.CheckBox
         Me.cbIntermissionPlayMusic = New System.Windows.Forms.CheckBox
@@ -112,7 +112,7 @@ Partial Class frmOptions
         Me.tpDatabase.Controls.Add(Me.btnDBBackup)
         Me.tpDatabase.Controls.Add(Me.Label1)
         Me.tpDatabase.Controls.Add(Me.btnDBExport)
-        Me.tpDatabase.Controls.Add(Me.Button1)
+        Me.tpDatabase.Controls.Add(Me.btnDBPurge)
         Me.tpDatabase.Controls.Add(Me.Label4)
         Me.tpDatabase.Location = New System.Drawing.Point(4, 25)
         Me.tpDatabase.Name = "tpDatabase"
@@ -176,14 +176,14 @@ Partial Class frmOptions
         Me.btnDBExport.Text = "Export"
         Me.btnDBExport.UseVisualStyleBackColor = True
         '
-        'Button1
+        'btnDBPurge
         '
-        Me.Button1.Location = New System.Drawing.Point(203, 259)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(75, 23)
-        Me.Button1.TabIndex = 1
-        Me.Button1.Text = "Clear"
-        Me.Button1.UseVisualStyleBackColor = True
+        Me.btnDBPurge.Location = New System.Drawing.Point(203, 259)
+        Me.btnDBPurge.Name = "btnDBPurge"
+        Me.btnDBPurge.Size = New System.Drawing.Size(75, 23)
+        Me.btnDBPurge.TabIndex = 1
+        Me.btnDBPurge.Text = "Clear"
+        Me.btnDBPurge.UseVisualStyleBackColor = True
         '
         'Label4
         '
@@ -295,12 +295,12 @@ Partial Class frmOptions
         Me.tpPartyScreen.Controls.Add(Me.btnAddBG)
         Me.tpPartyScreen.Controls.Add(Me.btnRemoveMusic)
         Me.tpPartyScreen.Controls.Add(Me.btnAddMusic)
-        Me.tpPartyScreen.Controls.Add(Me.Button8)
-        Me.tpPartyScreen.Controls.Add(Me.Button7)
-        Me.tpPartyScreen.Controls.Add(Me.Button6)
-        Me.tpPartyScreen.Controls.Add(Me.Button5)
-        Me.tpPartyScreen.Controls.Add(Me.Button4)
-        Me.tpPartyScreen.Controls.Add(Me.Button3)
+        Me.tpPartyScreen.Controls.Add(Me.btnMsgColor)
+        Me.tpPartyScreen.Controls.Add(Me.btnSongColor)
+        Me.tpPartyScreen.Controls.Add(Me.btnSingerColor)
+        Me.tpPartyScreen.Controls.Add(Me.btnMsgFont)
+        Me.tpPartyScreen.Controls.Add(Me.btnSongFont)
+        Me.tpPartyScreen.Controls.Add(Me.btnSingerFont)
         Me.tpPartyScreen.Controls.Add(Me.cbIntermissionRandomMusic)
         Me.tpPartyScreen.Controls.Add(Me.cbIntermissionRandomImage)
         Me.tpPartyScreen.Controls.Add(Me.cbIntermissionPlayMusic)
@@ -356,59 +356,59 @@ Partial Class frmOptions
         Me.btnAddMusic.Text = "Add"
         Me.btnAddMusic.UseVisualStyleBackColor = True
         '
-        'Button8
+        'btnMsgColor
         '
-        Me.Button8.Location = New System.Drawing.Point(241, 54)
-        Me.Button8.Name = "Button8"
-        Me.Button8.Size = New System.Drawing.Size(39, 21)
-        Me.Button8.TabIndex = 27
-        Me.Button8.Text = "Color"
-        Me.Button8.UseVisualStyleBackColor = True
+        Me.btnMsgColor.Location = New System.Drawing.Point(241, 54)
+        Me.btnMsgColor.Name = "btnMsgColor"
+        Me.btnMsgColor.Size = New System.Drawing.Size(39, 21)
+        Me.btnMsgColor.TabIndex = 27
+        Me.btnMsgColor.Text = "Color"
+        Me.btnMsgColor.UseVisualStyleBackColor = True
         '
-        'Button7
+        'btnSongColor
         '
-        Me.Button7.Location = New System.Drawing.Point(70, 98)
-        Me.Button7.Name = "Button7"
-        Me.Button7.Size = New System.Drawing.Size(39, 21)
-        Me.Button7.TabIndex = 26
-        Me.Button7.Text = "Color"
-        Me.Button7.UseVisualStyleBackColor = True
+        Me.btnSongColor.Location = New System.Drawing.Point(70, 98)
+        Me.btnSongColor.Name = "btnSongColor"
+        Me.btnSongColor.Size = New System.Drawing.Size(39, 21)
+        Me.btnSongColor.TabIndex = 26
+        Me.btnSongColor.Text = "Color"
+        Me.btnSongColor.UseVisualStyleBackColor = True
         '
-        'Button6
+        'btnSingerColor
         '
-        Me.Button6.Location = New System.Drawing.Point(70, 54)
-        Me.Button6.Name = "Button6"
-        Me.Button6.Size = New System.Drawing.Size(39, 21)
-        Me.Button6.TabIndex = 25
-        Me.Button6.Text = "Color"
-        Me.Button6.UseVisualStyleBackColor = True
+        Me.btnSingerColor.Location = New System.Drawing.Point(70, 54)
+        Me.btnSingerColor.Name = "btnSingerColor"
+        Me.btnSingerColor.Size = New System.Drawing.Size(39, 21)
+        Me.btnSingerColor.TabIndex = 25
+        Me.btnSingerColor.Text = "Color"
+        Me.btnSingerColor.UseVisualStyleBackColor = True
         '
-        'Button5
+        'btnMsgFont
         '
-        Me.Button5.Location = New System.Drawing.Point(201, 54)
-        Me.Button5.Name = "Button5"
-        Me.Button5.Size = New System.Drawing.Size(36, 21)
-        Me.Button5.TabIndex = 24
-        Me.Button5.Text = "Font"
-        Me.Button5.UseVisualStyleBackColor = True
+        Me.btnMsgFont.Location = New System.Drawing.Point(201, 54)
+        Me.btnMsgFont.Name = "btnMsgFont"
+        Me.btnMsgFont.Size = New System.Drawing.Size(36, 21)
+        Me.btnMsgFont.TabIndex = 24
+        Me.btnMsgFont.Text = "Font"
+        Me.btnMsgFont.UseVisualStyleBackColor = True
         '
-        'Button4
+        'btnSongFont
         '
-        Me.Button4.Location = New System.Drawing.Point(30, 98)
-        Me.Button4.Name = "Button4"
-        Me.Button4.Size = New System.Drawing.Size(36, 21)
-        Me.Button4.TabIndex = 23
-        Me.Button4.Text = "Font"
-        Me.Button4.UseVisualStyleBackColor = True
+        Me.btnSongFont.Location = New System.Drawing.Point(30, 98)
+        Me.btnSongFont.Name = "btnSongFont"
+        Me.btnSongFont.Size = New System.Drawing.Size(36, 21)
+        Me.btnSongFont.TabIndex = 23
+        Me.btnSongFont.Text = "Font"
+        Me.btnSongFont.UseVisualStyleBackColor = True
         '
-        'Button3
+        'btnSingerFont
         '
-        Me.Button3.Location = New System.Drawing.Point(30, 54)
-        Me.Button3.Name = "Button3"
-        Me.Button3.Size = New System.Drawing.Size(36, 21)
-        Me.Button3.TabIndex = 22
-        Me.Button3.Text = "Font"
-        Me.Button3.UseVisualStyleBackColor = True
+        Me.btnSingerFont.Location = New System.Drawing.Point(30, 54)
+        Me.btnSingerFont.Name = "btnSingerFont"
+        Me.btnSingerFont.Size = New System.Drawing.Size(36, 21)
+        Me.btnSingerFont.TabIndex = 22
+        Me.btnSingerFont.Text = "Font"
+        Me.btnSingerFont.UseVisualStyleBackColor = True
         '
         'cbIntermissionRandomMusic
         '
@@ -711,7 +711,7 @@ Partial Class frmOptions
     Friend WithEvents colSBNum As System.Windows.Forms.ColumnHeader
     Friend WithEvents colSBDescription As System.Windows.Forms.ColumnHeader
     Friend WithEvents colSBFile As System.Windows.Forms.ColumnHeader
-    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents btnDBPurge As System.Windows.Forms.Button
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents cbCDGOnTop As System.Windows.Forms.CheckBox
     Friend WithEvents cbIntermissionPlayMusic As System.Windows.Forms.CheckBox
@@ -740,12 +740,12 @@ Partial Class frmOptions
     Friend WithEvents fdgFontSelect As System.Windows.Forms.FontDialog
     Friend WithEvents cbIntermissionRandomMusic As System.Windows.Forms.CheckBox
     Friend WithEvents cbIntermissionRandomImage As System.Windows.Forms.CheckBox
-    Friend WithEvents Button8 As System.Windows.Forms.Button
-    Friend WithEvents Button7 As System.Windows.Forms.Button
-    Friend WithEvents Button6 As System.Windows.Forms.Button
-    Friend WithEvents Button5 As System.Windows.Forms.Button
-    Friend WithEvents Button4 As System.Windows.Forms.Button
-    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents btnMsgColor As System.Windows.Forms.Button
+    Friend WithEvents btnSongColor As System.Windows.Forms.Button
+    Friend WithEvents btnSingerColor As System.Windows.Forms.Button
+    Friend WithEvents btnMsgFont As System.Windows.Forms.Button
+    Friend WithEvents btnSongFont As System.Windows.Forms.Button
+    Friend WithEvents btnSingerFont As System.Windows.Forms.Button
     Friend WithEvents cdgColorSelect As System.Windows.Forms.ColorDialog
     Friend WithEvents dlgSelectSoundFile As System.Windows.Forms.OpenFileDialog
     Friend WithEvents dlgSelectBGImage As System.Windows.Forms.OpenFileDialog

@@ -277,7 +277,7 @@ Public Class frmOptions
         End If
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub btnDBPurge_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDBPurge.Click
 
         ' This cannot be undone from the program, so the user must answer Yes to continue.
         If MessageBox.Show("You are about to remove all imported song entries from the database.  Are you sure you want to continue?", "Confirm Database Purge", MessageBoxButtons.YesNo) <> Windows.Forms.DialogResult.Yes Then Exit Sub
@@ -302,7 +302,7 @@ Public Class frmOptions
 
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+    Private Sub btnSingerFont_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSingerFont.Click
         ' The copy can be Nothing if the global was Nothing at load. In that case the dialog
         ' starts from the global font.
         If tempSingerFont Is Nothing Then
@@ -315,7 +315,7 @@ Public Class frmOptions
         End If
     End Sub
 
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
+    Private Sub btnSingerColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSingerColor.Click
         cdgColorSelect.Color = System.Drawing.ColorTranslator.FromWin32(GetSetting(Application.ProductName, "IntermissionFont", "SingerFontColor", 0))
         If cdgColorSelect.ShowDialog() <> Windows.Forms.DialogResult.Cancel Then
             ' Colours are written to the registry as soon as they are picked, unlike fonts, which
@@ -325,7 +325,7 @@ Public Class frmOptions
         End If
     End Sub
 
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+    Private Sub btnSongFont_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSongFont.Click
         If tempSongFont Is Nothing Then
             fdgFontSelect.Font = NextSongFont
         Else
@@ -336,7 +336,7 @@ Public Class frmOptions
         End If
     End Sub
 
-    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
+    Private Sub btnSongColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSongColor.Click
         cdgColorSelect.Color = System.Drawing.ColorTranslator.FromWin32(GetSetting(Application.ProductName, "IntermissionFont", "SongFontColor", 0))
         If cdgColorSelect.ShowDialog() <> Windows.Forms.DialogResult.Cancel Then
             SaveSetting(Application.ProductName, "IntermissionFont", "SongFontColor", System.Drawing.ColorTranslator.ToWin32(cdgColorSelect.Color))
@@ -344,7 +344,7 @@ Public Class frmOptions
         End If
     End Sub
 
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
+    Private Sub btnMsgFont_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMsgFont.Click
         If tempMsgFont Is Nothing Then
             fdgFontSelect.Font = CustomMessageFont
         Else
@@ -355,7 +355,7 @@ Public Class frmOptions
         End If
     End Sub
 
-    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
+    Private Sub btnMsgColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMsgColor.Click
         cdgColorSelect.Color = System.Drawing.ColorTranslator.FromWin32(GetSetting(Application.ProductName, "IntermissionFont", "CustomMsgFontColor", 0))
         If cdgColorSelect.ShowDialog() <> Windows.Forms.DialogResult.Cancel Then
             SaveSetting(Application.ProductName, "IntermissionFont", "CustomMsgFontColor", System.Drawing.ColorTranslator.ToWin32(cdgColorSelect.Color))

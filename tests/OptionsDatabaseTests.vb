@@ -20,7 +20,7 @@ Public Class OptionsDatabaseTests
                       fo.tcTabs.SelectedTab = fo.tpDatabase
                       fo.btnDBBackup.PerformClick()
                       fo.btnDBExport.PerformClick()
-                      fo.Button1.PerformClick()
+                      fo.btnDBPurge.PerformClick()
                   End Sub, False,
                   App.ChooseFile(strBackup, "Save"), App.Click("OK"),
                   App.ChooseFile(strCsv, "Save"), App.Click("OK"),

@@ -54,8 +54,8 @@ Public Class OptionsTests
                               fo.btnRemoveBG.PerformClick()
                               strNumbers = String.Join("|", fo.lvIntermissionBG.Items.Cast(Of ListViewItem).Select(Function(i) i.Text & "=" & Path.GetFileName(i.SubItems(1).Text)))
                               fo.btnAddMusic.PerformClick()
-                              fo.Button4.PerformClick()
-                              fo.Button7.PerformClick()
+                              fo.btnSongFont.PerformClick()
+                              fo.btnSongColor.PerformClick()
                               intColour = ColorTranslator.ToWin32(fo.cdgColorSelect.Color)
                               Assert.Equal(intColour.ToString, Setting("IntermissionFont", "SongFontColor"))
                           End Sub, True,

@@ -155,9 +155,9 @@ Public Class PlaybackTests
         Assert.Equal("-8/5%", press(Function() App.Main.pbVolUp, 1))
         Assert.Equal("5", GetSetting(App.Product, "PlayerSettings", "Volume", ""))
 
-        App.Run(Sub() App.Raise(App.Main.Label3, "OnClick", EventArgs.Empty))
+        App.Run(Sub() App.Raise(App.Main.lblMute, "OnClick", EventArgs.Empty))
         Assert.True(Mute_Active)
-        App.Run(Sub() App.Raise(App.Main.Label3, "OnClick", EventArgs.Empty))
+        App.Run(Sub() App.Raise(App.Main.lblMute, "OnClick", EventArgs.Empty))
         Assert.False(Mute_Active)
     End Sub
 
