@@ -36,7 +36,7 @@ Public Module GlobalVariables
     ''' <summary>
     ''' "Playing" or "Intermission".
     ''' </summary>
-    Public bCDGScreenMode As String = ""
+    Public strCDGScreenMode As String = ""
     Public bCDGPreviewEnabled As Boolean
 
     'INTERMISSION SCREEN

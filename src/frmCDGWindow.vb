@@ -209,7 +209,7 @@ Public Class frmCDGWindow
 
             If Not mStop Then
 
-                If bCDGScreenMode <> "Playing" Then ShowCDGWindow()
+                If strCDGScreenMode <> "Playing" Then ShowCDGWindow()
                 currentpos = Bass.BASS_ChannelBytes2Seconds(mMP3Stream, Bass.BASS_ChannelGetPosition(mMP3Stream)) * 1000
                 If CDGFrameIndex < mFrameCount Then
                     CDGFrameIndex = mFrameCount
@@ -241,7 +241,7 @@ Public Class frmCDGWindow
                 ' HideCDGWindow ends in ShowIntermissionScreen, so this is how the loop enters
                 ' intermission or reloads it after its settings change. The flag is cleared only
                 ' here, after UpdateIntermissionScreen has read it.
-                If bCDGScreenMode <> "Intermission" Or bIntermissionSettingsChanged Then
+                If strCDGScreenMode <> "Intermission" Or bIntermissionSettingsChanged Then
                     HideCDGWindow()
                     bIntermissionSettingsChanged = False
                 ElseIf Me.Visible And (GetSetting(Application.ProductName, "IntermissionScreen", "ShowIntermission", 0) = 0) Then
@@ -400,7 +400,7 @@ Public Class frmCDGWindow
 
     Public Sub ShowCDGWindow()
 
-        bCDGScreenMode = "Playing"
+        strCDGScreenMode = "Playing"
 
         HideIntermissionScreen()
 
@@ -454,7 +454,7 @@ Public Class frmCDGWindow
 
     Private Sub ShowIntermissionScreen()
 
-        bCDGScreenMode = "Intermission"
+        strCDGScreenMode = "Intermission"
 
         ' With intermission turned off, the window stays hidden and music stops. The mode is still
         ' "Intermission".
@@ -589,11 +589,11 @@ Public Class frmCDGWindow
 
         ' The player gets one more second to report Playing before a new track is chosen, so a
         ' track that is just starting is not replaced.
-        If IntermissionPlayer.playState <> WMPLib.WMPPlayState.wmppsPlaying And bCDGScreenMode = "Intermission" Then
+        If IntermissionPlayer.playState <> WMPLib.WMPPlayState.wmppsPlaying And strCDGScreenMode = "Intermission" Then
             Threading.Thread.Sleep(1000)
         End If
 
-        If IntermissionPlayer.playState <> WMPLib.WMPPlayState.wmppsPlaying And bCDGScreenMode = "Intermission" Then
+        If IntermissionPlayer.playState <> WMPLib.WMPPlayState.wmppsPlaying And strCDGScreenMode = "Intermission" Then
 
             Dim tmpMusicFileName As String
 
@@ -642,7 +642,7 @@ Public Class frmCDGWindow
 
         ' A picture is chosen only while the box is hidden, so one background stays for the whole
         ' intermission until HideIntermissionBG.
-        If pbIntermission.Visible = False And bCDGScreenMode = "Intermission" Then
+        If pbIntermission.Visible = False And strCDGScreenMode = "Intermission" Then
 
             If GetSetting(Application.ProductName, "IntermissionScreen", "RandomizeImages", 0) = 1 Then
                 Dim i As Integer = rangen.Next(0, IntermissionBGCount)

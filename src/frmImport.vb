@@ -21,14 +21,14 @@ Public Class frmImport
     ''' Caps the result buffer; the ListView is filled in a single AddRange from this buffer.
     ''' </summary>
     Const MAX_SONG_SEARCH_RESULT_COUNT As Integer = 500000
-    Const ALWAYS_ADD_WITOUT_MP3_NO = 0
-    Const ALWAYS_ADD_WITOUT_MP3_YES = 1
-    Const ALWAYS_ADD_WITOUT_MP3_UKN = 2
-    Const ALWAYS_ASK_ADD_WITOUT_MP3_NO = 0
-    Const ALWAYS_ASK_ADD_WITOUT_MP3_YES = 1
-    Const ALWAYS_ASK_ADD_WITOUT_MP3_UKN = 2
-    Dim mAlwaysAddWithoutMP3 As Integer = ALWAYS_ADD_WITOUT_MP3_UKN
-    Dim mAlwaysAskAddWithoutMP3 As Integer = ALWAYS_ASK_ADD_WITOUT_MP3_UKN
+    Const ALWAYS_ADD_WITHOUT_MP3_NO = 0
+    Const ALWAYS_ADD_WITHOUT_MP3_YES = 1
+    Const ALWAYS_ADD_WITHOUT_MP3_UKN = 2
+    Const ALWAYS_ASK_ADD_WITHOUT_MP3_NO = 0
+    Const ALWAYS_ASK_ADD_WITHOUT_MP3_YES = 1
+    Const ALWAYS_ASK_ADD_WITHOUT_MP3_UKN = 2
+    Dim mAlwaysAddWithoutMP3 As Integer = ALWAYS_ADD_WITHOUT_MP3_UKN
+    Dim mAlwaysAskAddWithoutMP3 As Integer = ALWAYS_ASK_ADD_WITHOUT_MP3_UKN
     Private intSongSearchCount As Integer = 0
 
     ' Used for adding items quickly
@@ -43,8 +43,8 @@ Public Class frmImport
         lblImportStatus.Text = ""
         ' The answer to the missing-MP3 prompt lasts only for the life of this form and is reset
         ' on each load.
-        mAlwaysAddWithoutMP3 = ALWAYS_ADD_WITOUT_MP3_UKN
-        mAlwaysAskAddWithoutMP3 = ALWAYS_ASK_ADD_WITOUT_MP3_UKN
+        mAlwaysAddWithoutMP3 = ALWAYS_ADD_WITHOUT_MP3_UKN
+        mAlwaysAskAddWithoutMP3 = ALWAYS_ASK_ADD_WITHOUT_MP3_UKN
         pbProgress.Hide()
         EnableFormComponents()
     End Sub
@@ -223,11 +223,11 @@ Public Class frmImport
             ElseIf cFile.Extension.ToLower = ".cdg" Then
                 ' A .cdg is treated as playable only when an .mp3 with the same base name sits in
                 ' the same folder.
-                If Not mAlwaysAskAddWithoutMP3 = ALWAYS_ASK_ADD_WITOUT_MP3_NO And Not IO.File.Exists(cFile.DirectoryName & "\" & IO.Path.GetFileNameWithoutExtension(cFile.FullName) & ".mp3") Then
+                If Not mAlwaysAskAddWithoutMP3 = ALWAYS_ASK_ADD_WITHOUT_MP3_NO And Not IO.File.Exists(cFile.DirectoryName & "\" & IO.Path.GetFileNameWithoutExtension(cFile.FullName) & ".mp3") Then
                     If MessageBox.Show("Could not locate a corresponding MP3 file for '" & cFile.FullName & "'.  This file will not be included in the search results.  Would you like to be notified each time this occurs?", "No MP3 File", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then
-                        mAlwaysAskAddWithoutMP3 = ALWAYS_ASK_ADD_WITOUT_MP3_NO
+                        mAlwaysAskAddWithoutMP3 = ALWAYS_ASK_ADD_WITHOUT_MP3_NO
                     Else
-                        mAlwaysAskAddWithoutMP3 = ALWAYS_ASK_ADD_WITOUT_MP3_YES
+                        mAlwaysAskAddWithoutMP3 = ALWAYS_ASK_ADD_WITHOUT_MP3_YES
                     End If
                 ElseIf IO.File.Exists(cFile.DirectoryName & "\" & IO.Path.GetFileNameWithoutExtension(cFile.FullName) & ".mp3") Then
                     pbProgress.Increment(1)

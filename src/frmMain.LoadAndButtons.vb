@@ -53,7 +53,7 @@ Partial Public Class frmMain
                            44100, _
                            Un4seen.Bass.BASSInit.BASS_DEVICE_DEFAULT, _
                            Me.Handle) Then Throw New Exception(Bass.BASS_ErrorGetCode.ToString)
-            mBassInitalized = True
+            mBassInitialized = True
         Catch ex As Exception
             MsgBox("Unable to initialize the audio playback system.")
         End Try

@@ -18,7 +18,7 @@ Partial Public Class frmMain
 
         ' StopPlaybackBass frees BASS after every track, so BASS has to be initialised again here
         ' before a stream can be created. The -1 selects the default output device, at 44100 Hz.
-        If mBassInitalized = True Or Bass.BASS_Init(-1, 44100, 0, Me.Handle) Then
+        If mBassInitialized = True Or Bass.BASS_Init(-1, 44100, 0, Me.Handle) Then
             ' Flush stream handle
             mMP3Stream = 0
 
@@ -58,7 +58,7 @@ Partial Public Class frmMain
         ' Play works out the remaining time from currentpos, so it must start from zero again for
         ' the next song.
         currentpos = 0
-        mBassInitalized = False
+        mBassInitialized = False
     End Sub
 
     'This procedure handles the graceful shutdown of the program and cleanup of the program.
@@ -471,7 +471,7 @@ Partial Public Class frmMain
     Private Sub PreProcessFiles()
         Dim cdgFileName As String = ""
         Dim mp3FileName As String
-        Dim tempSubDi As String
+        Dim tempSubDir As String
 
         ' The names of the last song are cleared, so a song without a pair is never played as it.
         mCDGFileName = ""
@@ -482,10 +482,10 @@ Partial Public Class frmMain
         If Regex.IsMatch(strPlayerCurrentFile, "\.zip$", RegexOptions.IgnoreCase) Then
             ' Each archive gets its own random subfolder, so extractions from different songs stay
             ' apart.
-            tempSubDi = System.IO.Path.GetTempPath() + System.IO.Path.GetRandomFileName
-            System.IO.Directory.CreateDirectory(tempSubDi)
-            mTempDir = tempSubDi
-            cdgFileName = Unzip.UnzipMP3GFiles(strPlayerCurrentFile, tempSubDi)
+            tempSubDir = System.IO.Path.GetTempPath() + System.IO.Path.GetRandomFileName
+            System.IO.Directory.CreateDirectory(tempSubDir)
+            mTempDir = tempSubDir
+            cdgFileName = Unzip.UnzipMP3GFiles(strPlayerCurrentFile, tempSubDir)
 
         ElseIf Regex.IsMatch(strPlayerCurrentFile, "\.cdg$", RegexOptions.IgnoreCase) Then
             cdgFileName = strPlayerCurrentFile

@@ -40,7 +40,7 @@ Partial Public Class frmMain
     Dim mFrameCount As Long = 0
     Dim mTempDir As String
 
-    Dim mBassInitalized As Boolean = False
+    Dim mBassInitialized As Boolean = False
 
     Dim bUserIsAdjustingSongPos As Boolean = False
 

@@ -46,7 +46,7 @@ Public Class CdgTests
         App.Post(Sub() App.Main.btnPlayerPlay.PerformClick())
         App.WaitFor(Function() Not mStop AndAlso currentpos > 300, "the song to play")
         Threading.Thread.Sleep(200)
-        Assert.Equal({"Playing", "True", RED.ToString}, App.Cdg(Function(w) {bCDGScreenMode, w.Visible.ToString, App.MiddleColour(w.pbCDGScreen).ToString}))
+        Assert.Equal({"Playing", "True", RED.ToString}, App.Cdg(Function(w) {strCDGScreenMode, w.Visible.ToString, App.MiddleColour(w.pbCDGScreen).ToString}))
         Assert.Equal(RED, App.Get(Function() App.MiddleColour(App.Main.pbPreview)))
         ' The preview fills its own box wherever the box sits in its panel.
         Dim ptPreview As Point = App.Get(Function() App.Main.pbPreview.Location)
@@ -167,7 +167,7 @@ Public Class CdgTests
             App.WaitFor(Function() App.Main.lblPlayerArtistName.Text = "Interlude", "the intermission music's title")
 
             App.Post(Sub() App.Main.btnPlayerPlay.PerformClick())
-            App.WaitForCdg(Function(w) bCDGScreenMode = "Playing" AndAlso Not w.pbIntermission.Visible, "the song to replace the intermission")
+            App.WaitForCdg(Function(w) strCDGScreenMode = "Playing" AndAlso Not w.pbIntermission.Visible, "the song to replace the intermission")
             App.WaitForCdg(Function(w) mStop AndAlso w.pbIntermission.Visible, "the next intermission")
             Assert.Equal(strBackgrounds.Except({strFirst}).Single, App.Cdg(Function(w) w.pbIntermission.ImageLocation))
         Finally
