@@ -361,15 +361,15 @@ Public Class frmCDGWindow
         ' The saved value comes from bIsFullScreen, not WindowState, so hiding the window does not
         ' erase the preference.
         If bIsFullScreen Then
-            SaveSetting(Application.ProductName, "CDGWindow", "FullScreen", CStr(1))
+            SaveSetting(Application.ProductName, "CDGWindow", "FullScreen", "1")
         Else
-            SaveSetting(Application.ProductName, "CDGWindow", "FullScreen", CStr(0))
+            SaveSetting(Application.ProductName, "CDGWindow", "FullScreen", "0")
         End If
 
         If bAlwaysOnTop Then
-            SaveSetting(Application.ProductName, "CDGWindow", "AlwaysOnTop", CStr(1))
+            SaveSetting(Application.ProductName, "CDGWindow", "AlwaysOnTop", "1")
         Else
-            SaveSetting(Application.ProductName, "CDGWindow", "AlwaysOnTop", CStr(0))
+            SaveSetting(Application.ProductName, "CDGWindow", "AlwaysOnTop", "0")
         End If
 
     End Sub

@@ -190,7 +190,6 @@ Public Class frmFileSelect
         Dim SQLselectStr As String = "SELECT * FROM SINGERLIST ORDER BY SingerName ASC"
         Dim SelCmdSingers As OleDb.OleDbCommand
         Dim drReader As OleDb.OleDbDataReader
-        Dim i As Integer
 
         cbSinger.Items.Clear()
 
@@ -202,7 +201,6 @@ Public Class frmFileSelect
 
         drReader = SelCmdSingers.ExecuteReader
 
-        i = 0
         Do While drReader.Read
             cbSinger.Items.Add(drReader("SingerName").ToString)
 

@@ -86,7 +86,7 @@ Public Class frmImport
         ' The status label doubles as a busy flag: it is non-empty while a search, import or
         ' cleanup runs. That work is lower on this stack, pumping messages, and can't clear it
         ' until this handler returns, so the dialog stays open until the work is done.
-        If lblImportStatus.Text <> "" Then 'imp status 
+        If lblImportStatus.Text <> "" Then
             e.Cancel = True
             Return
         End If

@@ -318,9 +318,7 @@ Partial Public Class frmMain
     ''' BASS_ChannelSetPosition, so a value of 90500 seeks to 90.5 seconds.
     ''' </summary>
     Private Sub tbrPlayerSongPosition_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbrPlayerSongPosition.Scroll
-        Dim SongPosInBytes As Double = tbrPlayerSongPosition.Value
-        Dim SongInSeconds As Double = SongPosInBytes / 1000
-        Bass.BASS_ChannelSetPosition(mMP3Stream, SongInSeconds)
+        Bass.BASS_ChannelSetPosition(mMP3Stream, tbrPlayerSongPosition.Value / 1000)
 
 
     End Sub

@@ -18,7 +18,7 @@ Partial Public Class frmMain
 
         ' StopPlaybackBass frees BASS after every track, so BASS has to be initialised again here
         ' before a stream can be created. The -1 selects the default output device, at 44100 Hz.
-        If mBassInitialized = True Or Bass.BASS_Init(-1, 44100, 0, Me.Handle) Then
+        If mBassInitialized = True Or Bass.BASS_Init(-1, 44100, BASSInit.BASS_DEVICE_DEFAULT, Me.Handle) Then
             ' Flush stream handle
             mMP3Stream = 0
 

@@ -163,16 +163,11 @@ Partial Public Class frmMain
     Private Sub lvPlayList_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lvPlayList.DragDrop
         If sender Is Nothing Then Exit Sub
         If TypeOf sender Is System.Windows.Forms.ListView Then
-            Dim lv As System.Windows.Forms.ListView
-            lv = sender
-
             ' Only dragged ListViewItems are added to the playlist, and any other data is ignored.
             If e.Data.GetDataPresent(GetType(ListViewItem)) Then
                 ' get the item, and pull string from it
                 AddSongToPlayList(e.Data.GetData(GetType(ListViewItem)))
             End If
-
-            lv = Nothing
         End If
     End Sub
 
@@ -184,7 +179,6 @@ Partial Public Class frmMain
 
             ' The dragged item itself is the payload that lvPlayList_DragDrop reads back.
             lv.DoDragDrop(e.Item, DragDropEffects.Move)
-            lv = Nothing
         End If
     End Sub
 
@@ -230,7 +224,6 @@ Partial Public Class frmMain
             ClearSongFromPlayer()
 
 
-            Dim litem As New ListViewItem
             ' The song is loaded while it is still selected, and only then removed. Removing it
             ' first would empty SelectedItems.
             LoadSong(lvPlayList.SelectedItems(0))

@@ -21,7 +21,6 @@ Public Class frmSingerEdit
 
         'Pre-size the temp listviewtem array
         ReDim lvi(10000)
-        lviTemp = New ListViewItem
 
         lvSingers.Items.Clear()
 

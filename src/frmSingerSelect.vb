@@ -27,7 +27,6 @@ Public Class frmSingerSelect
         'Create required objects
         Dim objCommand As New OleDbCommand
         Dim objReader As OleDbDataReader
-        Dim iCount As Integer
         Dim SQL As String
 
         SQL = "SELECT * FROM SINGERLIST ORDER BY SingerName ASC"
@@ -40,8 +39,7 @@ Public Class frmSingerSelect
         'Open reader
         objReader = objCommand.ExecuteReader
 
-        'Loop through list                      
-        iCount = 0
+        'Loop through list
         Do While objReader.Read()
             cbSinger.Items.Add(objReader.Item("SingerName").ToString)
         Loop

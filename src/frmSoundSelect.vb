@@ -36,12 +36,8 @@ Public Class frmSoundSelect
 
     Private Sub btnBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowse.Click
 
-        Dim tempResult As DialogResult
-        'Get a file to add
-        tempResult = Me.dlgGetFile.ShowDialog
-
-        'If valid file
-        If tempResult <> System.Windows.Forms.DialogResult.Cancel Then
+        'Get a file to add, if valid file
+        If Me.dlgGetFile.ShowDialog <> System.Windows.Forms.DialogResult.Cancel Then
             'Set textbox to new file name
             Me.txtFileName.Text = dlgGetFile.FileName
             ' Picking a file replaces the description with the bare file name, so horn.wav gives
