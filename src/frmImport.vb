@@ -345,20 +345,20 @@ Public Class frmImport
 
     Function CleanUpDatabaseDuplicates()
         Dim strTotalCountquery As String
-        Dim strKeepOldestquery As String
+        Dim strLowestIDquery As String
         Dim strDeleteSongsquery As String
         Dim intRowCount As Long
         Dim cmdTotalCountCommand As OleDb.OleDbCommand
         Dim rdrReader As OleDb.OleDbDataReader
-        Dim cmdKeepOldestCommand As New OleDb.OleDbCommand
+        Dim cmdLowestIDCommand As New OleDb.OleDbCommand
         Dim cmdDeleteSongsCommand As OleDb.OleDbCommand
         '   Delete duplicates from table if Location is the same
-        strKeepOldestquery = "SELECT Location, min(SongID) as SongID, count(*) FROM SongList group by Location having count(*) > 1;"  'only gets lowest id of dups
+        strLowestIDquery = "SELECT Location, min(SongID) as SongID, count(*) FROM SongList group by Location having count(*) > 1;"  'only gets lowest id of dups
         strDeleteSongsquery = "DELETE FROM SongList where SongID = ?"
         strTotalCountquery = "SELECT Count(*) AS TheCount FROM (SELECT Location, min(SongID) as aSongID, count(*) FROM SongList group by Location having count(*) > 1)  AS [a];"
-        cmdKeepOldestCommand.Connection = frmMain.connSongDB
-        cmdKeepOldestCommand.CommandType = CommandType.Text
-        cmdKeepOldestCommand.CommandText = strKeepOldestquery
+        cmdLowestIDCommand.Connection = frmMain.connSongDB
+        cmdLowestIDCommand.CommandType = CommandType.Text
+        cmdLowestIDCommand.CommandText = strLowestIDquery
         lblImportStatus.Text = "Cleaning Duplicates From Database"
         cmdTotalCountCommand = New OleDb.OleDbCommand(strTotalCountquery, frmMain.connSongDB)
         intRowCount = CInt(cmdTotalCountCommand.ExecuteScalar)
@@ -367,7 +367,7 @@ Public Class frmImport
         ' maximum.
         pbProgress.Maximum = intRowCount
         pbProgress.Show()
-        rdrReader = cmdKeepOldestCommand.ExecuteReader()
+        rdrReader = cmdLowestIDCommand.ExecuteReader()
         ' Each pass removes only one row per duplicated Location, so the query is re-run until no
         ' groups remain. Three rows at one Location take two passes: 3 to 2, then 2 to 1.
         Do While rdrReader.HasRows
@@ -384,14 +384,14 @@ Public Class frmImport
                 cmdDeleteSongsCommand.Dispose()
                 pbProgress.Increment(1)
             End While
-            cmdKeepOldestCommand.CommandText = strKeepOldestquery
-            cmdKeepOldestCommand.Parameters.Clear()
+            cmdLowestIDCommand.CommandText = strLowestIDquery
+            cmdLowestIDCommand.Parameters.Clear()
             ' The reader is closed before the query is run again on the same connection.
             rdrReader.Close()
-            rdrReader = cmdKeepOldestCommand.ExecuteReader
+            rdrReader = cmdLowestIDCommand.ExecuteReader
         Loop
         rdrReader.Close()
-        cmdKeepOldestCommand.Dispose()
+        cmdLowestIDCommand.Dispose()
         cmdTotalCountCommand.Dispose()
         lblImportStatus.Text = ""
         Return (0)

@@ -149,9 +149,9 @@ Partial Public Class frmMain
     End Sub
     Private Sub btnSearchYouTube_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' Each click opens a new web player window.
-        frmX = New frmWebPlayer
-        frmX.Show()
-        frmX.PlayFlash()
+        mWebPlayer = New frmWebPlayer
+        mWebPlayer.Show()
+        mWebPlayer.PlayFlash()
 
     End Sub
 

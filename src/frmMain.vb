@@ -5,7 +5,7 @@ Imports WMPLib
 Partial Public Class frmMain
     'This part of the form class should handle most of the tasks related to the window drawing itself 
 
-    Private frmX As frmWebPlayer
+    Private mWebPlayer As frmWebPlayer
 
     'GLOBAL VARIABLES
     Public strPlayerCurrentSinger As String = ""

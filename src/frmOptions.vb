@@ -138,7 +138,7 @@ Public Class frmOptions
     End Sub
 
     Private Sub ApplyPlayerSettings()
-        Dim TrailerCount As Integer
+        Dim SlotNumber As Integer
         Dim CurrentItem As ListViewItem
 
         'Player settings.
@@ -236,25 +236,25 @@ Public Class frmOptions
         SaveSetting(Application.ProductName, "IntermissionFont", "CustomMsgFontSize", tempMsgFont.Size)
 
         'Save the backgrounds.
-        For TrailerCount = 1 To 25
+        For SlotNumber = 1 To 25
             ' Slots are filled by list position, not by the item's Number text, so the list order
             ' becomes the slot order.
-            If TrailerCount <= lvIntermissionBG.Items.Count Then
-                SaveSetting(Application.ProductName, "IntermissionScreenBackground", "File" & TrailerCount.ToString, lvIntermissionBG.Items(TrailerCount - 1).SubItems(1).Text)
+            If SlotNumber <= lvIntermissionBG.Items.Count Then
+                SaveSetting(Application.ProductName, "IntermissionScreenBackground", "File" & SlotNumber.ToString, lvIntermissionBG.Items(SlotNumber - 1).SubItems(1).Text)
             Else
                 ' Loading stops at the first "NONE" slot, so every unused slot up to 25 is
                 ' rewritten as "NONE". Without this, entries removed from the list would reappear
                 ' from stale registry values.
-                SaveSetting(Application.ProductName, "IntermissionScreenBackground", "File" & TrailerCount.ToString, "NONE")
+                SaveSetting(Application.ProductName, "IntermissionScreenBackground", "File" & SlotNumber.ToString, "NONE")
             End If
         Next
 
         'Save the music.
-        For TrailerCount = 1 To 200
-            If TrailerCount <= lvIntermissionMusic.Items.Count Then
-                SaveSetting(Application.ProductName, "IntermissionScreenMusic", "File" & TrailerCount.ToString, lvIntermissionMusic.Items(TrailerCount - 1).SubItems(1).Text)
+        For SlotNumber = 1 To 200
+            If SlotNumber <= lvIntermissionMusic.Items.Count Then
+                SaveSetting(Application.ProductName, "IntermissionScreenMusic", "File" & SlotNumber.ToString, lvIntermissionMusic.Items(SlotNumber - 1).SubItems(1).Text)
             Else
-                SaveSetting(Application.ProductName, "IntermissionScreenMusic", "File" & TrailerCount.ToString, "NONE")
+                SaveSetting(Application.ProductName, "IntermissionScreenMusic", "File" & SlotNumber.ToString, "NONE")
             End If
         Next
 

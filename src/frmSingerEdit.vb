@@ -13,7 +13,7 @@ Public Class frmSingerEdit
         Dim strCommand As String = "SELECT * FROM SINGERLIST ORDER BY SingerName ASC"
         Dim lviTemp As ListViewItem
         Dim lvi() As ListViewItem
-        Dim formatElementCounter As Integer
+        Dim intSingerCount As Integer
 
 
         cmd.Connection = frmMain.connSongDB
@@ -28,7 +28,7 @@ Public Class frmSingerEdit
 
         dr = cmd.ExecuteReader()
 
-        formatElementCounter = 0
+        intSingerCount = 0
         While dr.Read()
             lviTemp = New ListViewItem
             lviTemp.SubItems(0).Text = dr.Item("SingerName").ToString()
@@ -36,8 +36,8 @@ Public Class frmSingerEdit
             lviTemp.SubItems.Add(dr.Item("SingerID").ToString())
 
             ' The array holds at most 10001 rows, so a larger table makes this index throw.
-            lvi(formatElementCounter) = lviTemp
-            formatElementCounter += 1
+            lvi(intSingerCount) = lviTemp
+            intSingerCount += 1
 
         End While
 
@@ -46,7 +46,7 @@ Public Class frmSingerEdit
         'Resize the array per number of elements loaded in temp String array
         lvSingers.BeginUpdate()
         ' With no rows this becomes lvi(-1), an empty array, and AddRange adds nothing.
-        ReDim Preserve lvi(formatElementCounter - 1)
+        ReDim Preserve lvi(intSingerCount - 1)
         lvSingers.Items.AddRange(lvi)
         lvSingers.EndUpdate()
     End Sub
